@@ -628,6 +628,14 @@ namespace MicroStationDGN {
         [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
         [System.Runtime.InteropServices.DispIdAttribute(1610743812)]
         public virtual extern void Refresh();
+        
+        /// <summary>
+        /// The default member: the line style of the given name.
+        /// </summary>
+        public virtual extern LineStyle this[object Index] {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            get;
+        }
     }
     
     /// <summary>

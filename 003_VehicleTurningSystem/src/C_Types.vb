@@ -1,4 +1,4 @@
-Imports Bentley.Interop.MicroStationDGN
+Imports MicroStationDGN
 Imports DGNColorSelector
 Imports System.Math
 ''' <summary>

@@ -210,7 +210,7 @@ Partial Public Class FrmVehicles
         Me.create_file()
     End Sub
 
-    Private Sub SaveVehiclesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveVehiclesToolStripMenuItem1.Click
+    Private Sub SaveVehiclesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveVehiclesToolStripMenuItem1.Click, DtVehicleDataBindingNavigatorSaveItem.Click
         Try
             'write changes to the file
             Me.Validate()
@@ -370,7 +370,7 @@ Partial Public Class FrmVehicles
 
 #Region "User Images Tab Event Handlers"
 
-    Private Sub btnImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImage.Click
         Try
             With Me.OpenFileDialog1
                 ' Only files that already exist can be chosen, because the stream below is opened
@@ -421,7 +421,7 @@ Partial Public Class FrmVehicles
         End Try
     End Sub
 
-    Private Sub RichTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RichTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.TextChanged
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -455,7 +455,7 @@ Partial Public Class FrmVehicles
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
         Dim response As DialogResult = MessageBox.Show("Delete User Image", "Confirm Delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If response = Windows.Forms.DialogResult.OK Then
@@ -474,11 +474,11 @@ Partial Public Class FrmVehicles
 
 #End Region
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         Help.ShowHelp(Me, "MSTurn 2.chm", HelpNavigator.TopicId, Str(1))
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         frmAbout.StartPosition = FormStartPosition.CenterScreen
         frmAbout.Show()
     End Sub

@@ -1,5 +1,4 @@
 Imports VehicleTurningSystem.Module1
-Imports MicroStationDGN = Bentley.Interop.MicroStationDGN
 
 
 Partial Public Class FrmVehicles
@@ -265,8 +264,6 @@ Partial Public Class FrmVehicles
 
     Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
 
-        Me.ButtonExit.Left = Me.ButtonExit.Left + 25
-
         ' Settings are only opened while MicroStation is running. Otherwise the user gets a
         ' message and nothing else changes.
         If Not isMicrostationRunning() Then
@@ -316,6 +313,17 @@ Partial Public Class FrmVehicles
 
         LocateElement()
 
+    End Sub
+
+    ''' <summary>
+    ''' Starts the CAD locate command with a locator that hands the accepted element back to
+    ''' ProcessSelection.
+    ''' </summary>
+    Private Sub LocateElement()
+        CADApp = GetMicrostationApplicationObject()
+        m_ElementSelector = New myElementLocator
+        m_ElementSelector.caller(Me) = Me
+        CADApp.CommandState.StartLocate(m_ElementSelector)
     End Sub
 
     'gets invoked to end the locate via form.focus in the module

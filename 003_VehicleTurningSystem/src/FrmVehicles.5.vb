@@ -3,7 +3,6 @@ Imports System.Runtime.InteropServices
 Imports System.Drawing.Graphics
 Imports System.Drawing.Drawing2D
 Imports System.IO
-Imports MicroStationDGN = Bentley.Interop.MicroStationDGN
 
 
 Imports DialogResult = System.Windows.Forms.DialogResult

@@ -1,6 +1,6 @@
 Imports System.Math
 Imports System.Windows.Forms.DataVisualization.Charting
-Imports BCOM = Bentley.Interop.MicroStationDGN
+Imports BCOM = MicroStationDGN
 
 Partial Public Class FrmVehicles
     Inherits System.Windows.Forms.Form

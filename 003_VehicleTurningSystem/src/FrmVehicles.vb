@@ -83,4 +83,13 @@ Partial Public Class FrmVehicles
     Private Shared Function SetForegroundWindow(ByVal hWnd As Integer) As Integer
     End Function
 
+    ''' <summary>
+    ''' Minimizes the form and brings the CAD window with this caption to the front.
+    ''' </summary>
+    Private Sub ActivateMicrostation(ByVal WindowCaption As String)
+        Me.WindowState = FormWindowState.Minimized
+        Dim hWnd As Integer = FindWindow(Nothing, WindowCaption)
+        If hWnd <> 0 Then SetForegroundWindow(hWnd)
+    End Sub
+
 End Class
