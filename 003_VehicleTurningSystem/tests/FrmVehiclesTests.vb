@@ -5,24 +5,6 @@
 ''' </summary>
 Public Class FrmVehiclesTests
 
-    Private Shared Function Control(Of T As Windows.Forms.Control)(ByVal form As Form, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Choose(ByVal form As FrmVehicles, ByVal vehicleName As String) As FrmVehicles
-        Dim list = Control(Of ListBox)(form, "ListBox1")
-        list.SelectedIndex = list.FindStringExact(vehicleName)
-        Application.DoEvents()
-        Return form
-    End Function
-
-    Private Shared Function Start() As FrmVehicles
-        Dim form As New FrmVehicles()
-        form.Show()
-        Application.DoEvents()
-        Return form
-    End Function
-
     <Fact>
     Public Sub StartsWithTheVehiclesOfTheDefaultFile()
         Using form = Start()

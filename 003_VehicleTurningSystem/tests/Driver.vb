@@ -1,0 +1,49 @@
+''' <summary>
+''' Drives the main window as the program builds it, and the CAD stand-in's design file.
+''' </summary>
+Friend Module Driver
+
+    Friend Function Control(Of T As Windows.Forms.Control)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Friend Function Start() As FrmVehicles
+        Dim form As New FrmVehicles()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Friend Function Choose(ByVal form As FrmVehicles, ByVal vehicleName As String) As FrmVehicles
+        Dim list = Control(Of ListBox)(form, "ListBox1")
+        list.SelectedIndex = list.FindStringExact(vehicleName)
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Writes a design file into a temp folder and makes it the CAD stand-in's active file.</summary>
+    Friend Function OpenDesign(ByVal text As String) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "VehicleTurningSystem.Tests", Guid.NewGuid().ToString() & ".design")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+        IO.File.WriteAllText(path, text)
+        Environment.SetEnvironmentVariable("CAD_DESIGN_FILE", path)
+        Return path
+    End Function
+
+    ''' <summary>Answers the next modal dialog (message box or dialog form) that opens.</summary>
+    Friend Sub AnswerNextDialog(ByVal answer As DialogResult)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms
+                    If f.Modal Then
+                        timer.Dispose()
+                        f.DialogResult = answer
+                        Return
+                    End If
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
+End Module
