@@ -44,7 +44,8 @@ Partial Public Class FrmVehicles
         Dim Roundup_Test As Object = nValue / nCeiling + (-0.5 + (-RoundUp And 1))
         ' A step of zero makes the quotient infinite or NaN, which cannot convert to Long.
         lAns = Fix(Roundup_Test)
-        Roundup_Test = CInt((Roundup_Test - lAns) * 1)
+        ' A tie is an exact multiple: rounding up keeps it (0.5 to even is 0), rounding down must too.
+        Roundup_Test = Math.Round(Roundup_Test - lAns, If(RoundUp, MidpointRounding.ToEven, MidpointRounding.AwayFromZero))
         nValue = lAns + Roundup_Test / 1
         Return nValue * nCeiling
 
