@@ -72,7 +72,10 @@ namespace MicroStationDGN
 
     public interface ElementEnumerator { }
     public interface Font : _Font { }
-    public interface _LineStyle { }
+    public interface _LineStyle
+    {
+        string Name { get; }
+    }
     public interface LineStyle : _LineStyle { }
     public interface LineStyleParameters : _LineStyleParameters { }
     public interface _InterpolationCurve { }

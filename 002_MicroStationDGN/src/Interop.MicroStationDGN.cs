@@ -497,6 +497,14 @@ namespace MicroStationDGN {
     public class LineStyleClass : _LineStyle, LineStyle {
         
         /// <summary>
+        /// The name of the line style.
+        /// </summary>
+        public virtual extern string Name {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            get;
+        }
+        
+        /// <summary>
         /// Restricted and hidden raw-buffer call. pVal's address and Size are passed to native
         /// code.
         /// </summary>

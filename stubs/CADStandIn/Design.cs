@@ -196,7 +196,7 @@ namespace CADStandIn
 
     public class StyleEntry : LineStyle
     {
-        public readonly string Name;
+        public string Name { get; }
         public StyleEntry(string name) { Name = name; }
     }
 
