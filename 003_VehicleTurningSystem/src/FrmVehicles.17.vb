@@ -41,6 +41,9 @@ Partial Public Class FrmVehicles
     End Sub
 
     Private Sub FrmVehicles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono validates every bound box on closing and refuses an empty one, which the framework
+        ' takes as a null value; the window closes as it does there.
+        e.Cancel = False
         My.Settings.ComboVehicleUnitsSelectedIndex = ComboVehicleUnits.SelectedIndex
     End Sub
 

@@ -46,4 +46,12 @@ Public Class FrmVehiclesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExitClosesTheWindow()
+        Dim form = Start()
+        form.ButtonExit.PerformClick()
+        Application.DoEvents()
+        Assert.True(form.IsDisposed)
+    End Sub
+
 End Class
