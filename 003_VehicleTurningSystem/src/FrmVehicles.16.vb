@@ -408,8 +408,10 @@ Partial Public Class FrmVehicles
 
                     byteWritten = Convert.ToBase64String(memStream.ToArray())
                     ' The picture is kept as Base64 text in RichTextBox1, and its TextChanged
-                    ' handler decodes it into pbUserImage.
+                    ' handler decodes it into pbUserImage. The box never has the focus, so it is not
+                    ' validated: the text is written into the vehicle's UserImage column here.
                     Me.RichTextBox1.Text = byteWritten
+                    Me.RichTextBox1.DataBindings("Text").WriteValue()
                     memStream.Close()
 
                 End If
@@ -466,6 +468,7 @@ Partial Public Class FrmVehicles
             ' Base64 of an empty array is empty text, so TextChanged clears the picture.
             byteWritten = Convert.ToBase64String(memStream.ToArray())
             Me.RichTextBox1.Text = byteWritten
+            Me.RichTextBox1.DataBindings("Text").WriteValue()
 
         Else
             Exit Sub

@@ -1342,8 +1342,9 @@ Partial Class FrmVehicles
         '
         'RichTextBox1
         '
-        Me.RichTextBox1.Visible = False
-        Me.RichTextBox1.Location = New System.Drawing.Point(220, 6)
+        ' Shown but behind pbUserImage: Mono binds only a control whose handle is created.
+        Me.RichTextBox1.TabStop = False
+        Me.RichTextBox1.Location = New System.Drawing.Point(6, 35)
         Me.RichTextBox1.Name = "RichTextBox1"
         Me.RichTextBox1.Size = New System.Drawing.Size(100, 23)
         Me.RichTextBox1.TabIndex = 3
