@@ -48,8 +48,10 @@ Partial Public Class FrmVehicles
 
     End Sub
 
-    Private Sub AddNewVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddNewVehicleToolStripMenuItem.Click
+    Private Sub AddNewVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddNewVehicleToolStripMenuItem.Click, BindingNavigatorAddNewItem.Click
         Me.DtVehicleDataBindingSource.AddNew()
+        ' The new vehicle, last in the list until it is ended, becomes the current one to edit.
+        Me.DtVehicleDataBindingSource.Position = Me.DtVehicleDataBindingSource.Count - 1
     End Sub
 
     Private Sub CopyCurrentVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyCurrentVehicleToolStripMenuItem.Click
@@ -71,7 +73,7 @@ Partial Public Class FrmVehicles
     Private Sub DeleteCurrentVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteCurrentVehicleToolStripMenuItem.Click
         ' Reading VehicleName below needs a current row.
         If IsNothing(Me.DtVehicleDataBindingSource.Current) Then Exit Sub
-        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName")
+        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName").ToString()
         ' Button2 is the default, so pressing Enter cancels rather than deletes.
         Dim response As DialogResult = MessageBox.Show("Are you sure you want to delete the current vehicle:" & vbLf + _vehiclename, "Confirm Delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If response = Windows.Forms.DialogResult.OK Then
@@ -83,7 +85,7 @@ Partial Public Class FrmVehicles
     End Sub
 
     Private Sub BindingNavigatorDeleteItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigatorDeleteItem.Click
-        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName")
+        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName").ToString()
         ' Button2 is the default, so pressing Enter cancels rather than deletes.
         Dim response As DialogResult = MessageBox.Show("Are you sure you want to delete the current vehicle:" & vbLf + _vehiclename, "Confirm Delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If response = Windows.Forms.DialogResult.OK Then

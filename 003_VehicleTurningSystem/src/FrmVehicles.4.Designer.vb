@@ -289,7 +289,7 @@ Partial Class FrmVehicles
         '
         'DtVehicleDataBindingNavigator
         '
-        Me.DtVehicleDataBindingNavigator.AddNewItem = Me.BindingNavigatorAddNewItem
+        Me.DtVehicleDataBindingNavigator.AddNewItem = Nothing
         Me.DtVehicleDataBindingNavigator.BindingSource = Me.DtVehicleDataBindingSource
         Me.DtVehicleDataBindingNavigator.CountItem = Me.BindingNavigatorCountItem
         Me.DtVehicleDataBindingNavigator.DeleteItem = Nothing
