@@ -136,7 +136,7 @@ Partial Public Class FrmVehicles
             fileSaveXmlFileDialog.Title = "Create New Vehicle Data File"
             fileSaveXmlFileDialog.Filter = "XML files (*.xml)|*.xml|All files|*.*"
 
-            appDataPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\MSTurn\VehicleLibraries"
+            appDataPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MSTurn", "VehicleLibraries")
 
             If Not Directory.Exists(appDataPath) Then
                 Directory.CreateDirectory(appDataPath)
@@ -245,7 +245,7 @@ Partial Public Class FrmVehicles
             fileSaveXmlFileDialog.Filter = "XML files (*.xml)|*.xml|All files|*.*"
             fileSaveXmlFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
 
-            appDataPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\MSTurn\VehicleLibraries"
+            appDataPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MSTurn", "VehicleLibraries")
 
             If Not Directory.Exists(appDataPath) Then
                 Directory.CreateDirectory(appDataPath)
@@ -385,7 +385,7 @@ Partial Public Class FrmVehicles
                 .Title = "Open Image file"
                 .FileName = ""
                 .Filter = "Image files (*.jpg, *.jpeg, *.jpe, *.bmp, *.png) | *.jpg; *.jpeg; *.jpe; *.bmp; *.png |All files(*.*)|*.*"
-                Dim pathString As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\MSTurn\VehicleLibraries"
+                Dim pathString As String = System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "MSTurn", "VehicleLibraries")
 
                 If Not System.IO.Directory.Exists(pathString) Then
                     System.IO.Directory.CreateDirectory(pathString)
