@@ -215,7 +215,8 @@ Partial Public Class FrmVehicles
     Private Sub SaveVehiclesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveVehiclesToolStripMenuItem1.Click, DtVehicleDataBindingNavigatorSaveItem.Click
         Try
             'write changes to the file
-            Me.Validate()
+            ' ValidateChildren commits the value still being typed (Mono's Validate does nothing).
+            Me.ValidateChildren()
             Me.DtVehicleDataBindingSource.EndEdit()
 
             'Save the dataset to an xml file
