@@ -46,4 +46,23 @@ Friend Module Driver
         timer.Start()
     End Sub
 
+    ''' <summary>Answers the next file dialog: types the file name and presses its Open or Save button.</summary>
+    Friend Sub AnswerNextFileDialog(ByVal fileName As String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms
+                    If f.Modal Then
+                        timer.Dispose()
+                        For Each c As Control In f.Controls
+                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
+                        Next
+                        CType(f.AcceptButton, Button).PerformClick()
+                        Return
+                    End If
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
 End Module
