@@ -48,8 +48,10 @@ Partial Public Class FrmVehicles
 
     End Sub
 
-    Private Sub AddNewVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddNewVehicleToolStripMenuItem.Click
+    Private Sub AddNewVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddNewVehicleToolStripMenuItem.Click, BindingNavigatorAddNewItem.Click
         Me.DtVehicleDataBindingSource.AddNew()
+        ' The new vehicle, last in the list until it is ended, becomes the current one to edit.
+        Me.DtVehicleDataBindingSource.Position = Me.DtVehicleDataBindingSource.Count - 1
     End Sub
 
     Private Sub CopyCurrentVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyCurrentVehicleToolStripMenuItem.Click
@@ -71,7 +73,7 @@ Partial Public Class FrmVehicles
     Private Sub DeleteCurrentVehicleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteCurrentVehicleToolStripMenuItem.Click
         ' Reading VehicleName below needs a current row.
         If IsNothing(Me.DtVehicleDataBindingSource.Current) Then Exit Sub
-        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName")
+        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName").ToString()
         ' Button2 is the default, so pressing Enter cancels rather than deletes.
         Dim response As DialogResult = MessageBox.Show("Are you sure you want to delete the current vehicle:" & vbLf + _vehiclename, "Confirm Delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If response = Windows.Forms.DialogResult.OK Then
@@ -83,7 +85,7 @@ Partial Public Class FrmVehicles
     End Sub
 
     Private Sub BindingNavigatorDeleteItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigatorDeleteItem.Click
-        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName")
+        Dim _vehiclename As String = Me.DtVehicleDataBindingSource.Current("VehicleName").ToString()
         ' Button2 is the default, so pressing Enter cancels rather than deletes.
         Dim response As DialogResult = MessageBox.Show("Are you sure you want to delete the current vehicle:" & vbLf + _vehiclename, "Confirm Delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If response = Windows.Forms.DialogResult.OK Then
@@ -134,7 +136,7 @@ Partial Public Class FrmVehicles
             fileSaveXmlFileDialog.Title = "Create New Vehicle Data File"
             fileSaveXmlFileDialog.Filter = "XML files (*.xml)|*.xml|All files|*.*"
 
-            appDataPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\MSTurn\VehicleLibraries"
+            appDataPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MSTurn", "VehicleLibraries")
 
             If Not Directory.Exists(appDataPath) Then
                 Directory.CreateDirectory(appDataPath)
@@ -213,7 +215,8 @@ Partial Public Class FrmVehicles
     Private Sub SaveVehiclesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveVehiclesToolStripMenuItem1.Click, DtVehicleDataBindingNavigatorSaveItem.Click
         Try
             'write changes to the file
-            Me.Validate()
+            ' ValidateChildren commits the value still being typed (Mono's Validate does nothing).
+            Me.ValidateChildren()
             Me.DtVehicleDataBindingSource.EndEdit()
 
             'Save the dataset to an xml file
@@ -243,7 +246,7 @@ Partial Public Class FrmVehicles
             fileSaveXmlFileDialog.Filter = "XML files (*.xml)|*.xml|All files|*.*"
             fileSaveXmlFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
 
-            appDataPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\MSTurn\VehicleLibraries"
+            appDataPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MSTurn", "VehicleLibraries")
 
             If Not Directory.Exists(appDataPath) Then
                 Directory.CreateDirectory(appDataPath)
@@ -383,7 +386,7 @@ Partial Public Class FrmVehicles
                 .Title = "Open Image file"
                 .FileName = ""
                 .Filter = "Image files (*.jpg, *.jpeg, *.jpe, *.bmp, *.png) | *.jpg; *.jpeg; *.jpe; *.bmp; *.png |All files(*.*)|*.*"
-                Dim pathString As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\MSTurn\VehicleLibraries"
+                Dim pathString As String = System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "MSTurn", "VehicleLibraries")
 
                 If Not System.IO.Directory.Exists(pathString) Then
                     System.IO.Directory.CreateDirectory(pathString)
@@ -408,8 +411,10 @@ Partial Public Class FrmVehicles
 
                     byteWritten = Convert.ToBase64String(memStream.ToArray())
                     ' The picture is kept as Base64 text in RichTextBox1, and its TextChanged
-                    ' handler decodes it into pbUserImage.
+                    ' handler decodes it into pbUserImage. The box never has the focus, so it is not
+                    ' validated: the text is written into the vehicle's UserImage column here.
                     Me.RichTextBox1.Text = byteWritten
+                    Me.RichTextBox1.DataBindings("Text").WriteValue()
                     memStream.Close()
 
                 End If
@@ -466,6 +471,7 @@ Partial Public Class FrmVehicles
             ' Base64 of an empty array is empty text, so TextChanged clears the picture.
             byteWritten = Convert.ToBase64String(memStream.ToArray())
             Me.RichTextBox1.Text = byteWritten
+            Me.RichTextBox1.DataBindings("Text").WriteValue()
 
         Else
             Exit Sub
