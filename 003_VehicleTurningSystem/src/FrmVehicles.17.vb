@@ -82,6 +82,12 @@ Partial Public Class FrmVehicles
     ''' Shows the fields, total length and picture of the chosen vehicle's type.
     ''' </summary>
     Private Sub ShowVehicle(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtVehicleDataBindingSource.CurrentChanged, VehicleTypeComboBox.SelectedValueChanged
+        ' Mono's DataBindings.Clear leaves the removed bindings listening to the move under way, and
+        ' they fill the boxes again from their old columns; so the boxes are set once it has ended.
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ShowVehicleFields)) Else ShowVehicleFields()
+    End Sub
+
+    Private Sub ShowVehicleFields()
         SetInputBoxes()
         sumSegments(VehicleTypeComboBox.SelectedValue)
         Dim vehicleType As Integer = Convert.ToInt32(VehicleTypeComboBox.SelectedValue)
