@@ -744,6 +744,8 @@ Partial Public Class FrmVehicles
                     txt_Wheelbase2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Wheelbase_1", True))
                     txt_Back2.DataBindings.Clear()
                     txt_Back2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Back_1", True))
+                    txtHitch2.DataBindings.Clear()
+                    txtHitch2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Hitch_1", True))
 
                     txt_Front3.DataBindings.Clear()
                     txt_Front3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Front_3", True))
@@ -751,6 +753,10 @@ Partial Public Class FrmVehicles
                     txt_Wheelbase3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Wheelbase_3", True))
                     txt_Back3.DataBindings.Clear()
                     txt_Back3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Back_3", True))
+                    txt_WheelWidth_3.DataBindings.Clear()
+                    txt_WheelWidth_3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Width_3", True))
+                    txt_VeichleWidth_3.DataBindings.Clear()
+                    txt_VeichleWidth_3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "VehicleWidth_3", True))
 
                 ' Type 13 shows the same fields as type 11 and binds them the same way. It also
                 ' shows the Label_H2 caption.
