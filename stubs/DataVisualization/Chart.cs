@@ -111,7 +111,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 float ix = across ? x + i * itemW : x, iy = (across ? y : y + i * rowH) + rowH / 2;
                 Series s = Series[i];
                 using (Pen p = MakePen(ColorOf(s), s.BorderWidth, s.BorderDashStyle)) g.DrawLine(p, ix + gap, iy, ix + gap + sample, iy);
-                using (var b = new SolidBrush(ForeColor)) g.DrawString(s.Name, Font, b, ix + gap + sample + 3, iy - sizes[i].Height / 2);
+                // Drawn about a translated origin: on a printed page Mono does not scale a text's own position.
+                DrawText(g, s.Name, Font, ForeColor, new PointF(ix + gap + sample + 3 + sizes[i].Width / 2, iy), 0);
             }
             if (across) { rf.Height -= h + 4; if (dock == Docking.Top) rf.Y += h + 4; }
             else { rf.Width -= w + 4; if (dock == Docking.Left) rf.X += w + 4; }
