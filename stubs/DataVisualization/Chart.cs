@@ -188,11 +188,16 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 Size size = chart.Width > 20 && chart.Height > 20 ? chart.Size : new Size(800, 500);
                 Rectangle m = e.MarginBounds;
                 float k = Math.Min(m.Width / (float)size.Width, m.Height / (float)size.Height);
-                GraphicsState st = e.Graphics.Save();
-                e.Graphics.TranslateTransform(m.X, m.Y);
-                e.Graphics.ScaleTransform(k, k);
-                chart.Render(e.Graphics, new Rectangle(Point.Empty, size), null);
-                e.Graphics.Restore(st);
+                // Drawn as on the screen, at three times its resolution, then scaled to the page.
+                using (var image = new Bitmap(size.Width * 3, size.Height * 3))
+                {
+                    using (Graphics g = Graphics.FromImage(image))
+                    {
+                        g.ScaleTransform(3, 3);
+                        chart.Render(g, new Rectangle(Point.Empty, size), null);
+                    }
+                    e.Graphics.DrawImage(image, m.X, m.Y, size.Width * k, size.Height * k);
+                }
             };
         }
 
