@@ -30,15 +30,15 @@ Friend Module Driver
         Return path
     End Function
 
-    ''' <summary>Answers the next modal dialog (message box or dialog form) that opens.</summary>
-    Friend Sub AnswerNextDialog(ByVal answer As DialogResult)
+    ''' <summary>Runs answer on the next modal dialog (message box or dialog form) that opens.</summary>
+    Friend Sub OnNextDialog(ByVal answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
                     If f.Modal Then
                         timer.Dispose()
-                        f.DialogResult = answer
+                        answer(f)
                         Return
                     End If
                 Next
@@ -46,23 +46,32 @@ Friend Module Driver
         timer.Start()
     End Sub
 
+    ''' <summary>Answers the next modal dialog (message box or dialog form) that opens.</summary>
+    Friend Sub AnswerNextDialog(ByVal answer As DialogResult)
+        OnNextDialog(Sub(f) f.DialogResult = answer)
+    End Sub
+
     ''' <summary>Answers the next file dialog: types the file name and presses its Open or Save button.</summary>
     Friend Sub AnswerNextFileDialog(ByVal fileName As String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms
-                    If f.Modal Then
-                        timer.Dispose()
-                        For Each c As Control In f.Controls
-                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
-                        Next
-                        CType(f.AcceptButton, Button).PerformClick()
-                        Return
-                    End If
+        OnNextDialog(
+            Sub(f)
+                For Each c As Control In f.Controls
+                    If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
                 Next
-            End Sub
-        timer.Start()
+                CType(f.AcceptButton, Button).PerformClick()
+            End Sub)
     End Sub
+
+    ''' <summary>Picks the path of a new design file, runs the chosen vehicle along it in metres at
+    ''' speed 0 (no lock-to-lock stop) and gives the lines the run added to the file.</summary>
+    Friend Function Run(ByVal form As FrmVehicles, ByVal design As String) As String()
+        Dim path = OpenDesign(design)
+        form.ComboPathUnits.SelectedIndex = 1
+        form.txt_Speed.Text = "0"
+        form.ButtonPath.PerformClick()
+        form.ButtonExecute.PerformClick()
+        Application.DoEvents()
+        Return IO.File.ReadAllLines(path).Skip(design.Split(CChar(vbLf)).Length - 1).ToArray()
+    End Function
 
 End Module

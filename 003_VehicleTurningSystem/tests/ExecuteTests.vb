@@ -18,18 +18,6 @@ Public Class ExecuteTests
         settings.Speed = speed
     End Sub
 
-    ''' <summary>Picks the path of a new design file, runs the chosen vehicle along it in metres at
-    ''' speed 0 (no lock-to-lock stop) and gives the lines the run added to the file.</summary>
-    Private Shared Function Run(ByVal form As FrmVehicles, ByVal design As String) As String()
-        Dim path = OpenDesign(design)
-        form.ComboPathUnits.SelectedIndex = 1
-        form.txt_Speed.Text = "0"
-        form.ButtonPath.PerformClick()
-        form.ButtonExecute.PerformClick()
-        Application.DoEvents()
-        Return IO.File.ReadAllLines(path).Skip(design.Split(CChar(vbLf)).Length - 1).ToArray()
-    End Function
-
     ''' <summary>The stations of a chart series, from the points' tooltips ("Station: 12.4 ...").</summary>
     Private Shared Function Stations(ByVal series As Object) As Double()
         Return CType(series.Points, IEnumerable(Of Object)).Select(Function(p) CDbl(p.ToolTip.Split(" "c)(1))).ToArray()

@@ -29,21 +29,17 @@ Public Class SettingsTests
         settings.EnvelopeLineType = "Dashed"
         settings.VehicleAsShape = True
         Dim shown As Object() = Nothing
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                Dim dialog = Application.OpenForms.OfType(Of frmSettings)().FirstOrDefault()
-                If dialog Is Nothing Then Return
-                timer.Dispose()
+        OnNextDialog(
+            Sub(f)
+                Dim dialog = CType(f, frmSettings)
                 shown = {dialog.TyreTreadColor.SelectedDGNValue, dialog.VehicleSweptEnvelopeColor.SelectedText, dialog.EnvelopeLevel.Text,
                          dialog.EnvelopeLineType.Text, String.Join(",", dialog.EnvelopeLineType.Items.Cast(Of String)()),
                          dialog.EnvelopeLineWeight.Items.Count, dialog.VehicleAsShape.Checked, dialog.TransparencySweep.Text}
                 dialog.TyreTreadColor.SelectedDGNValue = 1
                 dialog.EnvelopeLevel.Text = "Other"
                 dialog.ButtonCancel.PerformClick()
-            End Sub
+            End Sub)
         Using form = Start()
-            timer.Start()
             form.SettingsToolStripMenuItem.PerformClick()
         End Using
         Assert.Equal({7, "ByLevel (9)", "MSTurn_Envelope", "Dashed", "ByLevel,0,1,2,3,4,5,6,7,Dashed", 33, True, "50"}, shown)
@@ -53,7 +49,8 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub AColourLevelAndLineStyleSavedAreWhatTheNextDrawnVehicleCarries()
-        Dim design = OpenDesign("style Dashed" & vbLf & "chain" & vbLf & "line 0,10 50,10" & vbLf & "arc 50,30 20 -90 90" & vbLf & "end" & vbLf)
+        Const design As String = "style Dashed" & vbLf & "chain" & vbLf & "line 0,10 50,10" & vbLf & "arc 50,30 20 -90 90" & vbLf & "end" & vbLf
+        OpenDesign(design)
         Using dialog As New frmSettings
             dialog.Show()
             dialog.VehicleBodyOutlineColor.SelectedDGNValue = 7
@@ -63,12 +60,10 @@ Public Class SettingsTests
             dialog.ButtonOK.PerformClick()
         End Using
         settings.Reload()
+        Dim drawn As String
         Using form = Start()
-            form.ComboPathUnits.SelectedIndex = form.ComboVehicleUnits.SelectedIndex
-            form.ButtonPath.PerformClick()
-            form.ButtonExecute.PerformClick()
+            drawn = Run(form, design).First(Function(l) l.StartsWith("line "))
         End Using
-        Dim drawn = IO.File.ReadAllLines(design).SkipWhile(Function(l) l <> "end").First(Function(l) l.StartsWith("line "))
         Assert.EndsWith(" level=Body color=7 style=Dashed weight=3 group=1", drawn)
     End Sub
 
