@@ -21,7 +21,8 @@ Public Class DsXmlVehicle
             .Add("LastAxleSteeringType", GetType(Integer))
             .Add("LockToLock", GetType(Double))
             .Add("MaxTurningAngle", GetType(Double))
-            .Add("MaxSegmentAngle", GetType(Double))
+            ' Single units (types 1, 6 and 7) hide this box, but Execute still needs its value.
+            .Add("MaxSegmentAngle", GetType(Double)).DefaultValue = 80.0
             .Add("UserImage", GetType(String))
             For Each name As String In New String() {"Front", "Wheelbase", "Back", "Width", "VehicleWidth", "Hitch"}
                 For n As Integer = 0 To 5

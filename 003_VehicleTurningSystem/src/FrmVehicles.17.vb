@@ -41,9 +41,6 @@ Partial Public Class FrmVehicles
     End Sub
 
     Private Sub FrmVehicles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Mono validates every bound box on closing and refuses an empty one, which the framework
-        ' takes as a null value; the window closes as it does there.
-        e.Cancel = False
         My.Settings.ComboVehicleUnitsSelectedIndex = ComboVehicleUnits.SelectedIndex
     End Sub
 
@@ -54,6 +51,8 @@ Partial Public Class FrmVehicles
     End Sub
 
     Private Sub OpenDataFile(ByVal fileName As String)
+        ' A file that isn't a vehicle library fails here, before the loaded library is cleared.
+        Call New DsXmlVehicle().ReadXml(fileName)
         Me.DsXmlVehicle.Clear()
         Me.DsXmlVehicle.ReadXml(fileName)
         mXmlFilePath = fileName
@@ -92,9 +91,21 @@ Partial Public Class FrmVehicles
 
     Private Sub ShowVehicleFields()
         SetInputBoxes()
+        For Each b As Binding In DtVehicleDataBindingSource.CurrencyManager.Bindings
+            RemoveHandler b.Parse, AddressOf ParseEmptyAsNull
+            AddHandler b.Parse, AddressOf ParseEmptyAsNull
+        Next
         sumSegments(VehicleTypeComboBox.SelectedValue)
         Dim vehicleType As Integer = Convert.ToInt32(VehicleTypeComboBox.SelectedValue)
         Image1.Image = If(vehicleType > 0, My.Resources.ResourceManager.GetObject(VehicleTypes(vehicleType - 1, 1)), Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' An emptied number box stores an empty value, as the framework does; Mono's binding can't
+    ''' parse "" into a number and keeps the focus in the box.
+    ''' </summary>
+    Private Shared Sub ParseEmptyAsNull(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If "".Equals(e.Value) AndAlso e.DesiredType IsNot GetType(String) Then e.Value = DBNull.Value
     End Sub
 
 End Class

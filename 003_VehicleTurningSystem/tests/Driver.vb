@@ -30,35 +30,48 @@ Friend Module Driver
         Return path
     End Function
 
-    ''' <summary>Runs answer on the next modal dialog (message box or dialog form) that opens.</summary>
-    Friend Sub OnNextDialog(ByVal answer As Action(Of Form))
+    ''' <summary>Runs answer on the next modal dialog (message box or dialog form) that opens, other
+    ''' than one just answered, or on every one; disposing the timer given back stops the wait.</summary>
+    Friend Function OnNextDialog(ByVal answer As Action(Of Form), Optional ByVal answered As Form = Nothing, Optional ByVal every As Boolean = False) As Timer
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
-                    If f.Modal Then
-                        timer.Dispose()
+                    If f.Modal AndAlso f IsNot answered Then
+                        If Not every Then timer.Dispose()
                         answer(f)
                         Return
                     End If
                 Next
             End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
     ''' <summary>Answers the next modal dialog (message box or dialog form) that opens.</summary>
-    Friend Sub AnswerNextDialog(ByVal answer As DialogResult)
-        OnNextDialog(Sub(f) f.DialogResult = answer)
+    Friend Function AnswerNextDialog(ByVal answer As DialogResult) As Timer
+        Return OnNextDialog(Sub(f) f.DialogResult = answer)
+    End Function
+
+    ''' <summary>Types text into a box as the keyboard does: the box has the focus and its whole text is
+    ''' replaced by what is typed.</summary>
+    Friend Sub TypeInto(ByVal box As TextBox, ByVal text As String)
+        box.Focus()
+        Assert.True(box.Focused)
+        box.SelectAll()
+        box.SelectedText = text
     End Sub
 
-    ''' <summary>Answers the next file dialog: types the file name and presses its Open or Save button.</summary>
-    Friend Sub AnswerNextFileDialog(ByVal fileName As String)
+    ''' <summary>Answers the next file dialog: types the file name and presses its Open or Save button;
+    ''' then answers the message box that follows, if one is expected.</summary>
+    Friend Sub AnswerNextFileDialog(ByVal fileName As String, Optional ByVal thenAnswer As DialogResult = DialogResult.None)
         OnNextDialog(
             Sub(f)
                 For Each c As Control In f.Controls
                     If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
                 Next
                 CType(f.AcceptButton, Button).PerformClick()
+                If thenAnswer <> DialogResult.None Then OnNextDialog(Sub(m) m.DialogResult = thenAnswer, f)
             End Sub)
     End Sub
 

@@ -50,6 +50,23 @@ Public Class ExecuteTests
     End Sub
 
     <Fact>
+    Public Sub ACarAddedWithItsShownBoxesFilledRuns()
+        Using form = Start(), unexpected = OnNextDialog(Sub(f) f.DialogResult = DialogResult.OK, every:=True)
+            form.BindingNavigatorAddNewItem.PerformClick()
+            form.VehicleTypeComboBox.SelectedValue = 7
+            form.ComboVehicleUnits.SelectedIndex = 1
+            Application.DoEvents()
+            For Each typed In {form.VehicleNameTextBox, form.txt_Front, form.txt_Wheelbase, form.txt_Back, form.txt_WheelWidth, form.txt_VeichleWidth, form.txt_LockToLock, form.txt_MaxTurning}.
+                Zip({"Small car", "0.9", "2.7", "1", "1.5", "1.8", "3", "40"}, Function(box, text) New KeyValuePair(Of TextBox, String)(box, text))
+                TypeInto(typed.Key, typed.Value)
+            Next
+            Dim added = Run(form, "line 0,10 30,10" & vbLf)
+            Assert.StartsWith("Truck Max Turning Angle", form.ToolStripStatusLabel1.Text)
+            Assert.Contains(added, Function(l) l.Contains("level=" & settings.VehicleBodyOutlineLevel & " "))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AThreeUnitCombinationChosenAfterAnotherShowsItsOwnHitchAndWidths()
         Using form = Choose(Choose(Start(), "Truck and full trailer 19.2 m"), "Tractor, semitrailer and centre-axle trailer 21.6 m")
             Assert.Equal({"1.6", "2.1", "2.55"}, {form.txtHitch2.Text, form.txt_WheelWidth_3.Text, form.txt_VeichleWidth_3.Text})

@@ -60,6 +60,45 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub AValueStillBeingTypedIsSavedAndAnEmptiedBoxCanBeLeftAndTheWindowClosed()
+        Using form = Start()
+            AnswerNextFileDialog(TempFile("typed.xml"))
+            form.NewFileToolStripMenuItem.PerformClick()
+            form.BindingNavigatorAddNewItem.PerformClick()
+            form.VehicleTypeComboBox.SelectedValue = 7
+            Application.DoEvents()
+            TypeInto(form.txt_VeichleWidth, "1.7")
+            form.DtVehicleDataBindingNavigatorSaveItem.PerformClick()
+            Assert.Equal("1.7", Saved(TempFile("typed.xml")).Rows(0)("VehicleWidth_0").ToString())
+            TypeInto(form.VehicleNameTextBox, "Small car")
+            form.SaveVehiclesToolStripMenuItem1.PerformClick()
+            Assert.Equal({"Small car"}, Names(TempFile("typed.xml")))
+
+            TypeInto(form.txt_VeichleWidth, "")
+            form.txt_Front.Focus()
+            Assert.True(form.txt_Front.Focused)
+            form.SaveVehiclesToolStripMenuItem1.PerformClick()
+            Assert.Equal(DBNull.Value, Saved(TempFile("typed.xml")).Rows(0)("VehicleWidth_0"))
+
+            TypeInto(form.txt_Front, "")
+            form.ButtonExit.PerformClick()
+            Application.DoEvents()
+            Assert.True(form.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAFileThatIsNotAVehicleLibraryKeepsTheLoadedOne()
+        IO.File.WriteAllText(TempFile("not.xml"), "not xml")
+        Using form = Start()
+            AnswerNextFileDialog(TempFile("not.xml"), DialogResult.OK)
+            form.OpenVehicleDataFileToolStripMenuItem.PerformClick()
+            Assert.Equal(7, form.ListBox1.Items.Count)
+            Assert.Equal("Vehicle Turning Simulation - Datafile: DefaultVehicleData.xml", form.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CopyAddAndDeleteChangeTheListAndTheCopyGetsItsOwnID()
         Using form = Choose(Start(), "Bus 12.0 m")
             Dim names = Function() form.ListBox1.Items.Cast(Of DataRowView)().Select(Function(r) r("VehicleName").ToString()).ToArray()
