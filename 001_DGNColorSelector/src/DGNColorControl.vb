@@ -134,7 +134,9 @@ Public Class DGNColorControl
             rect.Y = e.Bounds.Y + 2
             rect.Width = 18
             rect.Height = (e.Bounds.Height - 5)
-            e.Graphics.FillRectangle(New SolidBrush(ArrColorInfo.Color), rect)
+            Using colorBrush As New SolidBrush(ArrColorInfo.Color)
+                e.Graphics.FillRectangle(colorBrush, rect)
+            End Using
             e.Graphics.DrawRectangle(System.Drawing.SystemPens.WindowText, rect)
             Dim Linebr As Brush = Nothing
             If ((e.State And DrawItemState.Selected) <> 0) Then

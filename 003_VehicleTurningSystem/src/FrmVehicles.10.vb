@@ -81,7 +81,7 @@ Partial Public Class FrmVehicles
             Dim mMatrix = CADApp.Matrix3dIdentity
 
             Dim pTextElement As TextElement
-            pTextElement = CADApp.CreateTextElement1(Nothing, Abs(Math.Round(myAngle, 1) / UnitFactor), nPoint, mMatrix)
+            pTextElement = CADApp.CreateTextElement1(Nothing, Abs(Math.Round(myAngle, 1)), nPoint, mMatrix)
 
             pTextElement.Color = 3
             pTextElement.Level = MyLevel

@@ -83,7 +83,7 @@ Partial Public Class FrmVehicles
         ' The probe length is twice the largest width, but never less than half the vehicle
         ' length. For example, a width of 2.55 gives 5.1; with fordonslen 12 the probe becomes 6.
         myMaxHalfWidth = myMaxHalfWidth * 2
-        If myMaxHalfWidth < fordonslen Then myMaxHalfWidth = fordonslen * 0.5
+        If myMaxHalfWidth < fordonslen * 0.5 Then myMaxHalfWidth = fordonslen * 0.5
 
         L1Point = 0
         L2Point = 0
@@ -143,7 +143,7 @@ Partial Public Class FrmVehicles
             pointchecked = False
             ' The scan starts at the first column that crossed the probe on an earlier path
             ' segment. L1Point never decreases, so columns before it are not tested again.
-            For loopindex2 = L1Point To UBound(OuterLeftArray, 2) - 1
+            For loopindex2 = L1Point To UBound(OuterLeftArray, 2)
                 'Only make comparison if within 1.25 * longest Vehicle
                 If OuterLeftArray(4, loopindex2) <= SegmentStation + fordonslen * 1.25 Then
                     'compare the envelope with the "central vector"
@@ -201,7 +201,7 @@ skipLinesegmentL:
             tempVal = 0.0
             LineIntersect = False
             pointchecked2 = False
-            For loopindex2 = L2Point To UBound(OuterRightArray, 2) - 1
+            For loopindex2 = L2Point To UBound(OuterRightArray, 2)
                 'Only make comparison if within 1.25 * longest Vehicle
                 If OuterRightArray(4, loopindex2) <= SegmentStation + fordonslen * 1.25 Then
                     ViewLine.x = OuterRightArray(0, loopindex2)

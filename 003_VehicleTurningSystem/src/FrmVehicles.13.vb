@@ -197,7 +197,8 @@ Partial Public Class FrmVehicles
             Chart_Speed_II.Series.Add(MySeries)
 
             ' Each label spans 5 units on either side of its value, so the text sits centred on 0,
-            ' 10, 20 and 30. The top one reads ">30".
+            ' 10, 20 and 30. The top one reads ">30". An earlier run's labels are cleared first.
+            Chart_Speed_II.ChartAreas(0).AxisY.CustomLabels.Clear()
             Chart_Speed_II.ChartAreas(0).AxisY.CustomLabels.Add(25, 35, ">30", 0, DataVisualization.Charting.LabelMarkStyle.None, DataVisualization.Charting.GridTickTypes.All)
             Chart_Speed_II.ChartAreas(0).AxisY.CustomLabels.Add(15, 25, "20", 0, DataVisualization.Charting.LabelMarkStyle.None, DataVisualization.Charting.GridTickTypes.All)
             Chart_Speed_II.ChartAreas(0).AxisY.CustomLabels.Add(5, 15, "10", 0, DataVisualization.Charting.LabelMarkStyle.None, DataVisualization.Charting.GridTickTypes.All)

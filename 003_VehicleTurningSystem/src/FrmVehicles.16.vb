@@ -397,7 +397,7 @@ Partial Public Class FrmVehicles
                 'display the dialog and evaluate only when selection is correct
                 If (.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                    Dim fStream As New System.IO.FileStream(.FileName, System.IO.FileMode.Open)
+                    Dim fStream As New System.IO.FileStream(.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     Dim binReader As New System.IO.BinaryReader(fStream)
                     Dim bytes() As Byte
 
@@ -516,7 +516,7 @@ End Class
             End Set
 
             Get
-                Return oCaller
+                Return m_oCaller
             End Get
 
         End Property

@@ -330,7 +330,7 @@ Partial Public Class FrmVehicles
                     txtHitch.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Hitch_0", True))
 
                     txt_WheelWidth_2.DataBindings.Clear()
-                    txt_WheelWidth_2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Width_2", True))
+                    txt_WheelWidth_2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "Width_1", True))
                     txt_VeichleWidth_2.DataBindings.Clear()
                     txt_VeichleWidth_2.DataBindings.Add(New System.Windows.Forms.Binding("Text", DtVehicleDataBindingSource, "VehicleWidth_1", True))
 

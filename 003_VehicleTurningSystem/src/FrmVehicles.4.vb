@@ -5,8 +5,8 @@ Partial Public Class FrmVehicles
     ''' Checks speed and lock to lock first, then the fields that VType needs, and only rebuilds
     ''' veichleCombination, myResHistory, Front, PrevFront and PrevBack when every check passes.
     ''' Because the checks form one ElseIf chain, a call shows at most one warning, for the first
-    ''' gap in the order written. After a warning no array is resized or overwritten, so the
-    ''' combination built by an earlier call stays in place. A VType outside the listed cases also
+    ''' gap in the order written. After a warning no array is resized or overwritten, so
+    ''' veichleCombination stays as the caller left it. A VType outside the listed cases also
     ''' changes nothing and shows no message.
     ''' </summary>
     Private Sub Setup_Vehicle_Before_Sweep(ByVal VType As Integer)
@@ -24,8 +24,12 @@ Partial Public Class FrmVehicles
             ' do this by falling through to the end, and the rest do it with Exit Sub, with the
             ' same effect.
             Exit Sub
-        ElseIf CDbl(txt_LockToLock.Text) <= 0 Then
+        ElseIf Not IsNumeric(txt_LockToLock.Text) OrElse CDbl(txt_LockToLock.Text) <= 0 Then
             MessageBox.Show(Me, "Bad value for Lock to lock! Must be above zero!" & vbLf & vbLf & "(A common value is 6-8 seconds)", "Bad value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        ' Types 1, 6 and 7 check the truck's fields one by one in their own case below.
+        ElseIf VType <> 1 And VType <> 6 And VType <> 7 And (Trim(txt_Front.Text) = "" Or Trim(txt_Wheelbase.Text) = "" Or Trim(txt_Back.Text) = "" Or Trim(txt_WheelWidth.Text) = "" Or Trim(txt_VeichleWidth.Text) = "" Or Trim(txt_MaxSegAngle.Text) = "") Then
+            MessageBox.Show(Me, "Missing value for the truck (F, WB, B, Wheel Width or Vehicle Width) or for Max Angle between Segments!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         Else
             Select Case VType
@@ -469,6 +473,24 @@ Partial Public Class FrmVehicles
                     ElseIf Trim(txt_Back2.Text) = "" Then
                         MessageBox.Show(Me, "Missing value for Back2 (B2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
+                    ElseIf Trim(txtHitch2.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Hitchpoint2 (H2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Front3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Front3 (F3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Wheelbase3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Wheelbase3 (WB3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Back3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Back3 (B3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_WheelWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Wheel Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_VeichleWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Vehicle Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
                     Else
                         ' With three segments, the one-dimensional arrays use indices 0 to 2.
                         ' Front, PrevFront and PrevBack are 2 by 4, the same as type 3.
@@ -530,6 +552,24 @@ Partial Public Class FrmVehicles
                     ElseIf Trim(txt_Back2.Text) = "" Then
                         MessageBox.Show(Me, "Missing value for Back2 (B2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
+                    ElseIf Trim(txtHitch2.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Hitchpoint2 (H2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Front3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Front3 (F3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Wheelbase3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Wheelbase3 (WB3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Back3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Back3 (B3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_WheelWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Wheel Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_VeichleWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Vehicle Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
                     Else
                         ReDim veichleCombination(2)
                         ReDim myResHistory(2)
@@ -588,6 +628,24 @@ Partial Public Class FrmVehicles
                         Exit Sub
                     ElseIf Trim(txt_Back2.Text) = "" Then
                         MessageBox.Show(Me, "Missing value for Back2 (B2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txtHitch2.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Hitchpoint2 (H2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Front3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Front3 (F3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Wheelbase3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Wheelbase3 (WB3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_Back3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for Back3 (B3)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_WheelWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Wheel Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    ElseIf Trim(txt_VeichleWidth_3.Text) = "" Then
+                        MessageBox.Show(Me, "Missing value for segment #3 Vehicle Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     Else
                         ReDim veichleCombination(2)

@@ -15,8 +15,9 @@ Partial Public Class FrmVehicles
 
     ''' <summary>
     ''' Stops at the first exceeded limit and jumps to PlotResults, so the rest of the path is
-    ''' not evaluated. A missing path, or a path shorter than one calculation step, exits before
-    ''' anything is drawn. A cancel jumps to FinishSweep and skips all result plotting.
+    ''' not evaluated. A missing path, a path shorter than one calculation step, or a vehicle value
+    ''' that Setup_Vehicle_Before_Sweep reports, exits before anything is drawn. A cancel jumps
+    ''' to FinishSweep and skips all result plotting.
     ''' </summary>
     Private Sub Execute_Sweep(ByVal VPath As MicroStationDGN.ChainableElement, ByVal VehicleTypeID As Integer, ByVal PlotSpacing As Double, ByVal PlotVehicle As Boolean, ByVal PlotSweep As Boolean, ByVal PlotOnlyFirstandLast As Boolean, ByVal Reverse As Boolean, ByVal LockToLock As Double, ByVal VehicleSpeed As Double, ByVal plotPerimeter As Boolean, ByVal ActiveSteeringType As Integer)
 
@@ -199,7 +200,11 @@ Partial Public Class FrmVehicles
             ReDim VehicleSweeplinesRightFrontwheel(4, 0)
             ReDim VehicleSweeplinesLeftFrontwheel(4, 0)
 
+            ' Setup builds the combination only when every value is there; after its warning
+            ' nothing is run, not even an earlier run's combination.
+            veichleCombination = Nothing
             Call Setup_Vehicle_Before_Sweep(VehicleTypeID)
+            If veichleCombination Is Nothing Then GoTo FinishSweep
 
             Dim start_workingpoint As New MicroStationDGN.Point3d
 
@@ -462,10 +467,10 @@ Partial Public Class FrmVehicles
 
                         Dim dblLocktoLockSpeed As Double
 
-                        ' The change in absolute turning angle since the last station. Zero is
+                        ' The change in turning angle since the last station. Zero is
                         ' replaced by a tiny value so the speed below does not divide by zero;
                         ' it then comes out huge and is charted as 30.
-                        dblOldTurningAngle = Math.Abs(dblTurningAngle) - Math.Abs(sweepturnresult.TurningAngle)
+                        dblOldTurningAngle = dblTurningAngle - sweepturnresult.TurningAngle
                         If dblOldTurningAngle = 0 Then
                             dblOldTurningAngle = 0.00000000000001
                         End If

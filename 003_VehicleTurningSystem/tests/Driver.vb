@@ -75,11 +75,11 @@ Friend Module Driver
             End Sub)
     End Sub
 
-    ''' <summary>Picks the path of a new design file, runs the chosen vehicle along it in metres at
-    ''' speed 0 (no lock-to-lock stop) and gives the lines the run added to the file.</summary>
-    Friend Function Run(ByVal form As FrmVehicles, ByVal design As String) As String()
+    ''' <summary>Picks the path of a new design file, runs the chosen vehicle along it in metres (or the
+    ''' path units given) at speed 0 (no lock-to-lock stop) and gives the lines the run added to the file.</summary>
+    Friend Function Run(ByVal form As FrmVehicles, ByVal design As String, Optional ByVal units As Integer = 1) As String()
         Dim path = OpenDesign(design)
-        form.ComboPathUnits.SelectedIndex = 1
+        form.ComboPathUnits.SelectedIndex = units
         form.txt_Speed.Text = "0"
         form.ButtonPath.PerformClick()
         form.ButtonExecute.PerformClick()

@@ -49,20 +49,73 @@ Public Class ExecuteTests
         End Using
     End Sub
 
+    ''' <summary>Adds a car in metres and types into its shown boxes: name, F, WB, B, wheel and vehicle
+    ''' width, lock to lock and max turning angle.</summary>
+    Private Shared Sub AddCar(ByVal form As FrmVehicles, ByVal ParamArray values As String())
+        form.BindingNavigatorAddNewItem.PerformClick()
+        form.VehicleTypeComboBox.SelectedValue = 7
+        form.ComboVehicleUnits.SelectedIndex = 1
+        Application.DoEvents()
+        For Each typed In {form.VehicleNameTextBox, form.txt_Front, form.txt_Wheelbase, form.txt_Back, form.txt_WheelWidth, form.txt_VeichleWidth, form.txt_LockToLock, form.txt_MaxTurning}.
+            Zip(values, Function(box, text) New KeyValuePair(Of TextBox, String)(box, text))
+            TypeInto(typed.Key, typed.Value)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ACarAddedWithItsShownBoxesFilledRuns()
         Using form = Start(), unexpected = OnNextDialog(Sub(f) f.DialogResult = DialogResult.OK, every:=True)
-            form.BindingNavigatorAddNewItem.PerformClick()
-            form.VehicleTypeComboBox.SelectedValue = 7
-            form.ComboVehicleUnits.SelectedIndex = 1
-            Application.DoEvents()
-            For Each typed In {form.VehicleNameTextBox, form.txt_Front, form.txt_Wheelbase, form.txt_Back, form.txt_WheelWidth, form.txt_VeichleWidth, form.txt_LockToLock, form.txt_MaxTurning}.
-                Zip({"Small car", "0.9", "2.7", "1", "1.5", "1.8", "3", "40"}, Function(box, text) New KeyValuePair(Of TextBox, String)(box, text))
-                TypeInto(typed.Key, typed.Value)
-            Next
+            AddCar(form, "Small car", "0.9", "2.7", "1", "1.5", "1.8", "3", "40")
             Dim added = Run(form, "line 0,10 30,10" & vbLf)
             Assert.StartsWith("Truck Max Turning Angle", form.ToolStripStatusLabel1.Text)
             Assert.Contains(added, Function(l) l.Contains("level=" & settings.VehicleBodyOutlineLevel & " "))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AShortWideVehicleOnAUTurnHasItsWholeSweepInTheEnvelope()
+        Using form = Start(), unexpected = OnNextDialog(Sub(f) f.DialogResult = DialogResult.OK, every:=True)
+            ' Twice its width, 4, lies between half its length, 2.1, and its length.
+            AddCar(form, "Yard tug", "0.1", "4", "0.1", "2", "2", "3", "45")
+            Dim added = Run(form, "chain" & vbLf & "line 0,10 20,10" & vbLf & "arc 20,16 6 -90 180" & vbLf & "line 20,22 0,22" & vbLf & "end" & vbLf)
+            ' In the U-turn of radius 6 about (20,16) the rear runs about 2.5 inside the path.
+            Dim envelope = added.Single(Function(l) l.Contains("level=" & settings.EnvelopeLevel & " ")).Split(" "c).Where(Function(p) p.Contains(","))
+            Assert.InRange(envelope.Select(Function(p) p.Split(","c)).Where(Function(p) Val(p(0)) > 20).Min(Function(p) Math.Sqrt((Val(p(0)) - 20) ^ 2 + (Val(p(1)) - 16) ^ 2)), 3.0, 3.8)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SteeringOverFromOneSideToTheOtherGetsFasterStepByStepThroughStraightAhead()
+        Using form = Choose(Start(), "Truck 12.0 m")
+            ' A left curve and then a right curve, both of radius 30: from station 44 to 50.4 the wheels
+            ' turn from left to right, more slowly as they go.
+            Run(form, "chain" & vbLf & "line 0,10 20,10" & vbLf & "arc 20,40 30 -90 45" & vbLf & "arc 62.4264,-2.4264 30 135 -45" & vbLf & "end" & vbLf)
+            Dim speeds = CType(form.Chart_Speed_II.Series(0).Points, IEnumerable(Of Object)).Select(Function(p) CStr(p.ToolTip).Split(" "c)).
+                Where(Function(p) CDbl(p(1)) >= 44 AndAlso CDbl(p(1)) < 50.4).Select(Function(p) CDbl(p(3))).ToArray()
+            Assert.Equal(speeds.OrderBy(Function(v) v), speeds)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("Tractor and semitrailer 16.5 m", 2, "txt_Front")>
+    <InlineData("Tractor, semitrailer and centre-axle trailer 21.6 m", 12, "txt_Front3")>
+    <InlineData("Tractor, semitrailer and centre-axle trailer 21.6 m", 11, Nothing)>
+    <InlineData("Tractor, semitrailer and centre-axle trailer 21.6 m", 13, Nothing)>
+    Public Sub AMissingValueIsReportedAndNothingRunsNotEvenTheVehicleOfTheRunBefore(ByVal vehicle As String, ByVal type As Integer, ByVal emptied As String)
+        Using form = Choose(Start(), "Truck 12.0 m")
+            Run(form, "line 0,10 30,10" & vbLf)
+            Choose(form, vehicle).VehicleTypeComboBox.SelectedValue = type
+            Application.DoEvents()
+            ' As types 11 and 13 this vehicle has no values in the columns of their third unit.
+            If emptied IsNot Nothing Then TypeInto(Control(Of TextBox)(form, emptied), "")
+            Dim captions As New List(Of String)
+            Using answer = OnNextDialog(Sub(f)
+                                            captions.Add(f.Text)
+                                            f.DialogResult = DialogResult.OK
+                                        End Sub, every:=True)
+                Assert.Empty(Run(form, "line 0,10 30,10" & vbLf))
+            End Using
+            Assert.Equal("Missing value", captions.First())
         End Using
     End Sub
 
@@ -90,8 +143,10 @@ Public Class ExecuteTests
     Public Sub ATrailerOnASharpTurnStopsOnTheSegmentAngleAndMarksIt()
         Using form = Choose(Start(), "Car and caravan 11.1 m")
             form.txt_MaxSegAngle.Text = "30"
+            ' In feet: the angle written at the marker is the same in every unit.
+            form.ComboVehicleUnits.SelectedIndex = 5
             AnswerNextDialog(DialogResult.OK)
-            Dim added = Run(form, "chain" & vbLf & "line 0,10 40,10" & vbLf & "arc 40,15 5 -90 180" & vbLf & "line 40,20 0,20" & vbLf & "end" & vbLf)
+            Dim added = Run(form, "chain" & vbLf & "line 0,10 40,10" & vbLf & "arc 40,15 5 -90 180" & vbLf & "line 40,20 0,20" & vbLf & "end" & vbLf, 5)
             Dim marker = added.Where(Function(l) l.Contains(" level=MSTurn_ErrNotes color=3 ")).ToArray()
             Assert.Equal({"line", "text"}, marker.Select(Function(l) l.Split(" "c)(0)))
             Assert.InRange(CDbl(marker(1).Split(""""c)(1)), 30.01, 40)

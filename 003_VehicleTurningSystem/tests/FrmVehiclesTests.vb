@@ -47,6 +47,16 @@ Public Class FrmVehiclesTests
     End Sub
 
     <Fact>
+    Public Sub ATwoUnitVehicleKeepsItsSecondUnitsWidthsWhenItsTypeChangesToAnotherTwoUnitType()
+        Using form = Choose(Start(), "Tractor and semitrailer 16.5 m")
+            Assert.Equal({"2.05", "2.55"}, {form.txt_WheelWidth_2.Text, form.txt_VeichleWidth_2.Text})
+            form.VehicleTypeComboBox.SelectedValue = 4
+            Application.DoEvents()
+            Assert.Equal({"2.05", "2.55"}, {form.txt_WheelWidth_2.Text, form.txt_VeichleWidth_2.Text})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExitClosesTheWindow()
         Dim form = Start()
         form.ButtonExit.PerformClick()

@@ -115,6 +115,11 @@ Public Class LibraryTests
             form.BindingNavigatorDeleteItem.PerformClick()
             Assert.Equal({"Bus 12.0 m", "Bus 12.0 m"}, names().Where(Function(n) n.StartsWith("Bus")))
             Assert.Equal(8, names().Length)
+            ' The same from the menu.
+            form.BindingNavigatorAddNewItem.PerformClick()
+            AnswerNextDialog(DialogResult.OK)
+            form.DeleteCurrentVehicleToolStripMenuItem.PerformClick()
+            Assert.Equal(8, names().Length)
         End Using
     End Sub
 
