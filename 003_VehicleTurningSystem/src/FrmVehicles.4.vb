@@ -7,7 +7,7 @@ Partial Public Class FrmVehicles
     ''' Because the checks form one ElseIf chain, a call shows at most one warning, for the first
     ''' gap in the order written. After a warning no array is resized or overwritten, so
     ''' veichleCombination stays as the caller left it. A VType outside the listed cases also
-    ''' changes nothing and shows no message.
+    ''' changes nothing; it shows a message only for an empty truck field.
     ''' </summary>
     Private Sub Setup_Vehicle_Before_Sweep(ByVal VType As Integer)
         ' Trim makes an entry of only spaces count as missing. Speed is only validated here and is
