@@ -52,9 +52,10 @@ Partial Public Class FrmVehicles
 
     Private Sub OpenDataFile(ByVal fileName As String)
         ' A file that isn't a vehicle library fails here, before the loaded library is cleared.
-        Call New DsXmlVehicle().ReadXml(fileName)
+        Dim loaded As New DsXmlVehicle()
+        loaded.ReadXml(fileName)
         Me.DsXmlVehicle.Clear()
-        Me.DsXmlVehicle.ReadXml(fileName)
+        Me.DsXmlVehicle.Merge(loaded)
         mXmlFilePath = fileName
         Me.Text = "Vehicle Turning Simulation - Datafile: " & System.IO.Path.GetFileName(mXmlFilePath)
         Me.DsXmlVehicle.AcceptChanges()
