@@ -42,7 +42,7 @@ Partial Public Class FrmVehicles
         InitializeComponent()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExecute.Click
+    Private Sub ButtonExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExecute.Click
 
 
         Try

@@ -202,9 +202,9 @@ Partial Public Class FrmVehicles
 
             ' Setup builds the combination only when every value is there; after its warning
             ' nothing is run, not even an earlier run's combination.
-            veichleCombination = Nothing
+            vehicleCombination = Nothing
             Call Setup_Vehicle_Before_Sweep(VehicleTypeID)
-            If veichleCombination Is Nothing Then GoTo FinishSweep
+            If vehicleCombination Is Nothing Then GoTo FinishSweep
 
             Dim start_workingpoint As New MicroStationDGN.Point3d
 
@@ -312,7 +312,7 @@ Partial Public Class FrmVehicles
             pathpoint = start_workingpoint
 
             ' set the front and previous (back) coordinates of every segment before the first step
-            cumulative_vehicle_length = veichleCombination(0).Wheelbase + calcdist
+            cumulative_vehicle_length = vehicleCombination(0).Wheelbase + calcdist
 
             ' The combination starts straight along the path tangent, with its previous front
             ' one step behind the start.
@@ -334,17 +334,17 @@ Partial Public Class FrmVehicles
             ' back is a further wheelbase behind. For example, with a tractor wheelbase of 5,
             ' a hitch of 1 and a trailer wheelbase of 8, the trailer front is at 6.2 and its
             ' back at 14.2.
-            For trailer_id = 1 To UBound(veichleCombination) ' each trailer in the combination
+            For trailer_id = 1 To UBound(vehicleCombination) ' each trailer in the combination
                 ' the segment before the first trailer is the vehicle itself
-                PrevFront(0, trailer_id) = pathpoint.X - (cumulative_vehicle_length + veichleCombination(trailer_id - 1).Hitch) / calcdist * (inpoint.X - pathpoint.X)
-                PrevFront(1, trailer_id) = pathpoint.Y - (cumulative_vehicle_length + veichleCombination(trailer_id - 1).Hitch) / calcdist * (inpoint.Y - pathpoint.Y)
+                PrevFront(0, trailer_id) = pathpoint.X - (cumulative_vehicle_length + vehicleCombination(trailer_id - 1).Hitch) / calcdist * (inpoint.X - pathpoint.X)
+                PrevFront(1, trailer_id) = pathpoint.Y - (cumulative_vehicle_length + vehicleCombination(trailer_id - 1).Hitch) / calcdist * (inpoint.Y - pathpoint.Y)
 
-                Frontdistance = cumulative_vehicle_length + veichleCombination(trailer_id - 1).Hitch
+                Frontdistance = cumulative_vehicle_length + vehicleCombination(trailer_id - 1).Hitch
 
-                PrevBack(0, trailer_id) = pathpoint.X - (Frontdistance + veichleCombination(trailer_id).Wheelbase) / calcdist * (inpoint.X - pathpoint.X)
-                PrevBack(1, trailer_id) = pathpoint.Y - (Frontdistance + veichleCombination(trailer_id).Wheelbase) / calcdist * (inpoint.Y - pathpoint.Y)
+                PrevBack(0, trailer_id) = pathpoint.X - (Frontdistance + vehicleCombination(trailer_id).Wheelbase) / calcdist * (inpoint.X - pathpoint.X)
+                PrevBack(1, trailer_id) = pathpoint.Y - (Frontdistance + vehicleCombination(trailer_id).Wheelbase) / calcdist * (inpoint.Y - pathpoint.Y)
 
-                cumulative_vehicle_length = cumulative_vehicle_length + veichleCombination(trailer_id - 1).Hitch + veichleCombination(trailer_id).Wheelbase
+                cumulative_vehicle_length = cumulative_vehicle_length + vehicleCombination(trailer_id - 1).Hitch + vehicleCombination(trailer_id).Wheelbase
             Next
 
 
@@ -408,7 +408,7 @@ Partial Public Class FrmVehicles
                 cancelsweep = False
 
                 ' each segment of the vehicle combination
-                For jjj = 0 To UBound(veichleCombination)
+                For jjj = 0 To UBound(vehicleCombination)
 
                     ' Lets the form process a cancel click, which sets cancelsweep.
                     Application.DoEvents()
@@ -420,7 +420,7 @@ Partial Public Class FrmVehicles
 
                     Dim sweepturndirection As Integer
 
-                    If jjj = UBound(veichleCombination) Then
+                    If jjj = UBound(vehicleCombination) Then
                         LastVehicleSegment = True
                     Else
                         LastVehicleSegment = False
@@ -437,7 +437,7 @@ Partial Public Class FrmVehicles
                     ' The order of segments matters. For segments after the first, Front was
                     ' set from the previous segment's hitch point earlier in this same
                     ' station.
-                    sweepturnresult = SweepPath(Front(0, jjj), Front(1, jjj), veichleCombination(jjj).Wheelbase, PrevFront(0, jjj), PrevFront(1, jjj), PrevBack(0, jjj), PrevBack(1, jjj), veichleCombination(jjj).Width, FirstVehicleSegment, LastVehicleSegment, ActiveSteeringType, VehicleTypeID, ii)
+                    sweepturnresult = SweepPath(Front(0, jjj), Front(1, jjj), vehicleCombination(jjj).Wheelbase, PrevFront(0, jjj), PrevFront(1, jjj), PrevBack(0, jjj), PrevBack(1, jjj), vehicleCombination(jjj).Width, FirstVehicleSegment, LastVehicleSegment, ActiveSteeringType, VehicleTypeID, ii)
 
                     hit_point.x = Front(0, jjj)
                     hit_point.y = Front(1, jjj)
@@ -445,7 +445,7 @@ Partial Public Class FrmVehicles
                     hit_pointCS.x = sweepturnresult.CenterBackpoint.x
                     hit_pointCS.y = sweepturnresult.CenterBackpoint.y
 
-                    oldcorners = CalcSegmentCorners(hit_point, hit_pointCS, veichleCombination(jjj), sweepturnresult, jjj, (ii * calcdist), VehicleTypeID, CurrentLengthunitsindex, ActiveSteeringType)
+                    oldcorners = CalcSegmentCorners(hit_point, hit_pointCS, vehicleCombination(jjj), sweepturnresult, jjj, (ii * calcdist), VehicleTypeID, CurrentLengthunitsindex, ActiveSteeringType)
 
                     If jjj = 0 Then
                         ' add the turning angle of the front vehicle to the diagram data
@@ -514,11 +514,11 @@ Partial Public Class FrmVehicles
                                 PlotVehicle = True
 
                                 'plot the other segments first, then the current one
-                                For iii As Integer = 0 To UBound(veichleCombination)
-                                    If iii <> jjj Then PlotSegment(myResHistory(iii), "CadTools_Vehicle", veichleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
+                                For iii As Integer = 0 To UBound(vehicleCombination)
+                                    If iii <> jjj Then PlotSegment(myResHistory(iii), "CadTools_Vehicle", vehicleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
                                 Next
 
-                                PlotSegment(myResHistory(jjj), "CadTools_Vehicle", veichleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
+                                PlotSegment(myResHistory(jjj), "CadTools_Vehicle", vehicleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
 
                                 GoTo PlotResults
 
@@ -535,7 +535,7 @@ Partial Public Class FrmVehicles
                                 MaxSweepWidth = Math.Abs(sweepturnresult.TurningAngle)
                             End If
 
-                            If Math.Abs(sweepturnresult.TurningAngle) > veichleCombination(0).MaxTurningAngle Then
+                            If Math.Abs(sweepturnresult.TurningAngle) > vehicleCombination(0).MaxTurningAngle Then
 
                                 MaxTurningExceeded = True
                                 MaxTurningExceededStation = ii * calcdist
@@ -543,11 +543,11 @@ Partial Public Class FrmVehicles
 
                                 PlotVehicle = True
                                 'plot the other segments first, then the current one
-                                For iii As Integer = 0 To UBound(veichleCombination)
-                                    If iii <> jjj Then PlotSegment(myResHistory(iii), "MSTurn_Vehicle", veichleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
+                                For iii As Integer = 0 To UBound(vehicleCombination)
+                                    If iii <> jjj Then PlotSegment(myResHistory(iii), "MSTurn_Vehicle", vehicleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
                                 Next
 
-                                PlotSegment(myResHistory(jjj), "MSTurn_Vehicle", veichleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
+                                PlotSegment(myResHistory(jjj), "MSTurn_Vehicle", vehicleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
 
                                 GoTo PlotResults
                             End If
@@ -572,7 +572,7 @@ Partial Public Class FrmVehicles
                                 ' Coupling segments are not counted, so only the first three
                                 ' other segments get a chart series. Each series uses its own
                                 ' vdata limit.
-                                If (veichleCombination(jjj).Type <> SegmentType.Coupling) Then
+                                If (vehicleCombination(jjj).Type <> SegmentType.Coupling) Then
 
                                     ObjectCounter = ObjectCounter + 1
                                     If ObjectCounter = 1 Then
@@ -625,7 +625,7 @@ Partial Public Class FrmVehicles
                                 ' unchanged.
                                 If SegmentTurnAngle > 180 Then SegmentTurnAngle = SegmentTurnAngle - 180
 
-                                If Math.Abs(SegmentTurnAngle) > veichleCombination(jjj).MaxSegmentTurningAngle Then
+                                If Math.Abs(SegmentTurnAngle) > vehicleCombination(jjj).MaxSegmentTurningAngle Then
 
                                     MaxSegmentTurningExceeded = True
                                     MaxSegmentTurningExceededStation = (ii * calcdist)
@@ -633,12 +633,12 @@ Partial Public Class FrmVehicles
 
                                     PlotVehicle = True
                                     'plot the other segments first, then the current one
-                                    For iii As Integer = 0 To UBound(veichleCombination)
-                                        If iii <> jjj Then PlotSegment(myResHistory(iii), "MSTurn_Vehicle", veichleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
+                                    For iii As Integer = 0 To UBound(vehicleCombination)
+                                        If iii <> jjj Then PlotSegment(myResHistory(iii), "MSTurn_Vehicle", vehicleCombination(iii), VehicleTypeID, CurrentLengthunitsindex)
                                     Next
 
 
-                                    PlotSegment(myResHistory(jjj), "MSTurn_Vehicle", veichleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
+                                    PlotSegment(myResHistory(jjj), "MSTurn_Vehicle", vehicleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
 
                                     ' mark the exceeded segment angle in the drawing
                                     PlotAngleExceed(myResHistory(jjj - 1).FrontAxleCenter, oldcorners.FrontAxleCenter, oldcorners.BackAxleCenter, SegmentTurnAngle, "MSTurn_ErrNotes", CurrentLengthunitsindex)
@@ -659,7 +659,7 @@ Partial Public Class FrmVehicles
                     If PlotVehicle = True Then
                         ' Draws the segment only on frame stations.
                         If Plotfirst = True Then
-                            PlotSegment(oldcorners, "MSTurn_Vehicle", veichleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
+                            PlotSegment(oldcorners, "MSTurn_Vehicle", vehicleCombination(jjj), VehicleTypeID, CurrentLengthunitsindex)
                         End If
                     End If
 
@@ -671,7 +671,7 @@ Partial Public Class FrmVehicles
                     PrevBack(1, jjj) = sweepturnresult.CenterBackpoint.y
 
                     ' the hitch point is the front of the next segment
-                    If jjj < UBound(veichleCombination) Then
+                    If jjj < UBound(vehicleCombination) Then
                         Front(0, jjj + 1) = oldcorners.HitchPoint.x
                         Front(1, jjj + 1) = oldcorners.HitchPoint.y
                     End If
@@ -726,7 +726,7 @@ PlotResults:
 
             ' The segment angle is reported only when the combination has more than one
             ' segment.
-            If UBound(veichleCombination) > 0 Then
+            If UBound(vehicleCombination) > 0 Then
                 myMessage = "Truck Max Turning Angle: " & Math.Round(MaxSweepWidth, 1) & "  Max Segment Angle: " & Math.Round(MaxSegmentAngle, 1) & "  Lowest speed along path: " & mySpeedSort & messSpeedSort
             End If
 

@@ -8,7 +8,7 @@ Partial Public Class FrmVehicles
 
 #Region "Form Events"
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
+    Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
         Me.Close()
     End Sub
 
@@ -303,7 +303,7 @@ Partial Public Class FrmVehicles
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPath.Click
+    Private Sub ButtonPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPath.Click
         ' Locating a path needs MicroStation. Without it the user gets a message and no locate is
         ' started.
         If Not isMicrostationRunning() Then

@@ -74,10 +74,10 @@ Partial Public Class FrmVehicles
         ReDim DragVertex(0)
         myMaxHalfWidth = 0.0
         Dim datacount As Integer
-        datacount = UBound(veichleCombination)
+        datacount = UBound(vehicleCombination)
         For i = 0 To datacount
-            If veichleCombination(i).VehicleWidth > myMaxHalfWidth Then myMaxHalfWidth = veichleCombination(i).VehicleWidth
-            If veichleCombination(i).Width > tempVal Then tempVal = veichleCombination(i).Width
+            If vehicleCombination(i).VehicleWidth > myMaxHalfWidth Then myMaxHalfWidth = vehicleCombination(i).VehicleWidth
+            If vehicleCombination(i).Width > tempVal Then tempVal = vehicleCombination(i).Width
         Next
         If tempVal > myMaxHalfWidth Then myMaxHalfWidth = tempVal
         ' The probe length is twice the largest width, but never less than half the vehicle

@@ -112,7 +112,7 @@ Partial Public Class FrmVehicles
 
             ' Steps 1 to 8 set here and below must stay in step with the Maximum of 8.
             ToolStripProgressBar1.Value = 1
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 ' Starting at -1 makes the first matching column land at index 0.
@@ -179,7 +179,7 @@ NextLeftFront:
             Next i
 
             ToolStripProgressBar1.Value = 2
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 j = -1
@@ -219,7 +219,7 @@ NextRightFront:
 
             ToolStripProgressBar1.Value = 3
             ' Front-wheel paths are drawn only for combination 0, whatever the upper bound of
-            ' veichleCombination.
+            ' vehicleCombination.
             For i = 0 To 0
 
 
@@ -303,7 +303,7 @@ NextLeftFrontwheel:
             Next i
 
             ToolStripProgressBar1.Value = 5
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 j = -1
@@ -341,7 +341,7 @@ NextLeftBack:
             Next i
 
             ToolStripProgressBar1.Value = 6
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 j = -1
@@ -379,7 +379,7 @@ NextRightBack:
             Next i
 
             ToolStripProgressBar1.Value = 7
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 j = -1
@@ -417,7 +417,7 @@ NextRightBackwheel:
             Next i
 
             ToolStripProgressBar1.Value = 8
-            For i = 0 To UBound(veichleCombination)
+            For i = 0 To UBound(vehicleCombination)
 
 
                 j = -1

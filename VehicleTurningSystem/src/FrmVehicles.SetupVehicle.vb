@@ -3,10 +3,10 @@ Partial Public Class FrmVehicles
 
     ''' <summary>
     ''' Checks speed and lock to lock first, then the fields that VType needs, and only rebuilds
-    ''' veichleCombination, myResHistory, Front, PrevFront and PrevBack when every check passes.
+    ''' vehicleCombination, myResHistory, Front, PrevFront and PrevBack when every check passes.
     ''' Because the checks form one ElseIf chain, a call shows at most one warning, for the first
     ''' gap in the order written. After a warning no array is resized or overwritten, so
-    ''' veichleCombination stays as the caller left it. A VType outside the listed cases also
+    ''' vehicleCombination stays as the caller left it. A VType outside the listed cases also
     ''' changes nothing; it shows a message only for an empty truck field.
     ''' </summary>
     Private Sub Setup_Vehicle_Before_Sweep(ByVal VType As Integer)
@@ -34,7 +34,7 @@ Partial Public Class FrmVehicles
         Else
             Select Case VType
                 ' Types 1, 6 and 7 build a single truck segment with no hitch value. In every case
-                ' index 0 of veichleCombination holds the truck, and only the truck gets
+                ' index 0 of vehicleCombination holds the truck, and only the truck gets
                 ' MaxTurningAngle.
                 Case 1, 6, 7
                     If Trim(txt_Front.Text) = "" Then
@@ -61,9 +61,9 @@ Partial Public Class FrmVehicles
                     Else
                         ' ReDim without Preserve discards the previous contents. All five arrays
                         ' are resized together so their sizes match one segment: index 0 only in
-                        ' veichleCombination and myResHistory, and a 2 by 1 shape for Front,
+                        ' vehicleCombination and myResHistory, and a 2 by 1 shape for Front,
                         ' PrevFront and PrevBack.
-                        ReDim veichleCombination(0)
+                        ReDim vehicleCombination(0)
                         ReDim myResHistory(0)
                         ReDim Front(1, 0)
                         ReDim PrevFront(1, 0)
@@ -79,7 +79,7 @@ Partial Public Class FrmVehicles
                         ' The lone truck is the only combination that sets the hitch marker flag
                         ' to False.
                         vdata1.ShowHitcPointinGraphic = False
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
 
                     End If
 
@@ -105,9 +105,9 @@ Partial Public Class FrmVehicles
                         MessageBox.Show(Me, "Missing value for Back2 (B2)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     Else
-                        ' With two segments, veichleCombination and myResHistory use indices 0 to
+                        ' With two segments, vehicleCombination and myResHistory use indices 0 to
                         ' 1. Front, PrevFront and PrevBack are 2 by 3, with upper bounds 1 and 2.
-                        ReDim veichleCombination(1)
+                        ReDim vehicleCombination(1)
                         ReDim myResHistory(1)
                         ReDim Front(1, 2)
                         ReDim PrevFront(1, 2)
@@ -121,7 +121,7 @@ Partial Public Class FrmVehicles
                         vdata1.Type = SegmentType.Truck
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
                         vdata1.ShowHitcPointinGraphic = True
                         ' The trailer is the last segment, so its hitch is fixed at 0 rather than
                         ' read from a field.
@@ -142,7 +142,7 @@ Partial Public Class FrmVehicles
                         ' Every segment takes the same maximum angle between segments from
                         ' txt_MaxSegAngle. Trailers get no MaxTurningAngle of their own.
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
 
                     End If
 
@@ -174,7 +174,7 @@ Partial Public Class FrmVehicles
                     Else
                         ' With three segments, the one-dimensional arrays use indices 0 to 2.
                         ' Front, PrevFront and PrevBack are 2 by 4.
-                        ReDim veichleCombination(2)
+                        ReDim vehicleCombination(2)
                         ReDim myResHistory(2)
                         ReDim Front(1, 3)
                         ReDim PrevFront(1, 3)
@@ -189,7 +189,7 @@ Partial Public Class FrmVehicles
                         vdata1.Type = SegmentType.Truck
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
 
                         ' The coupling stores 0 for Hitch, Front and Back. Its Wheelbase comes
                         ' from H2 rather than from a wheelbase field.
@@ -203,7 +203,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.Coupling
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
 
 
                         ' The trailer closes the chain with hitch 0. F2, B2 and WB2 describe this
@@ -216,7 +216,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata3.Type = SegmentType.trailer
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
                     End If
 
                 ' Type 9 chains four segments: truck, trailer, coupling and trailer. The segment
@@ -265,7 +265,7 @@ Partial Public Class FrmVehicles
                     Else
                         ' With four segments, the one-dimensional arrays use indices 0 to 3.
                         ' Front, PrevFront and PrevBack are 2 by 5.
-                        ReDim veichleCombination(3)
+                        ReDim vehicleCombination(3)
                         ReDim myResHistory(3)
                         ReDim Front(1, 4)
                         ReDim PrevFront(1, 4)
@@ -280,7 +280,7 @@ Partial Public Class FrmVehicles
                         vdata1.Type = SegmentType.Truck
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
 
                         ' Here H2 becomes the first trailer's own hitch, whereas type 3 uses H2 as
                         ' the coupling length.
@@ -292,7 +292,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.trailer
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
 
                         vdata3.Hitch = 0
                         vdata3.Front = 0
@@ -304,7 +304,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata3.Type = SegmentType.Coupling
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
 
                         ' The last trailer keeps hitch 0 and takes F3, B3 and WB3.
                         vdata4.Hitch = 0
@@ -315,7 +315,7 @@ Partial Public Class FrmVehicles
                         vdata4.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata4.Type = SegmentType.trailer
                         vdata4.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(3) = vdata4
+                        vehicleCombination(3) = vdata4
                     End If
                 ' Type 10 chains six segments: truck, trailer, coupling, trailer, coupling and
                 ' trailer. After the truck, the segments use width sets #2, #3, #3, #4 and #4 in
@@ -379,9 +379,9 @@ Partial Public Class FrmVehicles
                         MessageBox.Show(Me, "Missing value for Hitchpoint4 (H4)!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     Else
-                        ' With six segments, veichleCombination and myResHistory use indices 0 to
+                        ' With six segments, vehicleCombination and myResHistory use indices 0 to
                         ' 5. Front, PrevFront and PrevBack are 2 by 7, 14 elements each.
-                        ReDim veichleCombination(5)
+                        ReDim vehicleCombination(5)
                         ReDim myResHistory(5)
                         ReDim Front(1, 6)
                         ReDim PrevFront(1, 6)
@@ -395,7 +395,7 @@ Partial Public Class FrmVehicles
                         vdata1.Type = SegmentType.Truck
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
 
                         vdata2.Hitch = txtHitch2.Text
                         vdata2.Front = txt_Front2.Text
@@ -405,7 +405,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.trailer
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
 
                         vdata3.Hitch = 0
                         vdata3.Front = 0
@@ -415,7 +415,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata3.Type = SegmentType.Coupling
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
 
                         vdata4.Hitch = txt_Back3.Text
                         vdata4.Front = txt_Front3.Text
@@ -425,7 +425,7 @@ Partial Public Class FrmVehicles
                         vdata4.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata4.Type = SegmentType.trailer
                         vdata4.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(3) = vdata4
+                        vehicleCombination(3) = vdata4
 
                         ' The second coupling follows the same 0, 0, 0 pattern, with its Wheelbase
                         ' taken from H4.
@@ -437,7 +437,7 @@ Partial Public Class FrmVehicles
                         vdata5.VehicleWidth = txt_VeichleWidth_4.Text
                         vdata5.Type = SegmentType.Coupling
                         vdata5.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(4) = vdata5
+                        vehicleCombination(4) = vdata5
 
                         ' The final trailer closes the chain with hitch 0 and takes the segment #4
                         ' dimensions.
@@ -449,7 +449,7 @@ Partial Public Class FrmVehicles
                         vdata6.VehicleWidth = txt_VeichleWidth_4.Text
                         vdata6.Type = SegmentType.trailer
                         vdata6.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(5) = vdata6
+                        vehicleCombination(5) = vdata6
 
                     End If
                 ' Types 11, 12 and 13 build truck, trailer and trailer with no coupling segment
@@ -494,7 +494,7 @@ Partial Public Class FrmVehicles
                     Else
                         ' With three segments, the one-dimensional arrays use indices 0 to 2.
                         ' Front, PrevFront and PrevBack are 2 by 4, the same as type 3.
-                        ReDim veichleCombination(2)
+                        ReDim vehicleCombination(2)
                         ReDim myResHistory(2)
                         ReDim Front(1, 3)
                         ReDim PrevFront(1, 3)
@@ -509,7 +509,7 @@ Partial Public Class FrmVehicles
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
                         vdata1.ShowHitcPointinGraphic = True
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
                         ' In type 11 the first trailer carries H2 as its hitch and shows its hitch
                         ' marker, because a second trailer follows it.
                         vdata2.Hitch = txtHitch2.Text
@@ -523,7 +523,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.trailer
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
                         vdata3.Front = -1 * txt_Front3.Text
                         vdata3.Back = txt_Back3.Text
                         vdata3.Wheelbase = txt_Wheelbase3.Text
@@ -531,7 +531,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata3.Type = SegmentType.trailer
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
                     End If
                 Case 12
                     If Trim(txt_WheelWidth_2.Text) = "" Then
@@ -571,7 +571,7 @@ Partial Public Class FrmVehicles
                         MessageBox.Show(Me, "Missing value for segment #3 Vehicle Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     Else
-                        ReDim veichleCombination(2)
+                        ReDim vehicleCombination(2)
                         ReDim myResHistory(2)
                         ReDim Front(1, 3)
                         ReDim PrevFront(1, 3)
@@ -586,7 +586,7 @@ Partial Public Class FrmVehicles
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
                         vdata1.ShowHitcPointinGraphic = True
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
 
                         vdata2.Hitch = txtHitch2.Text
                         ' Type 12 keeps F2 as entered and flips only F3.
@@ -598,7 +598,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.trailer
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
 
                         vdata3.Front = -1 * txt_Front3.Text
                         vdata3.Back = txt_Back3.Text
@@ -607,7 +607,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata3.Type = SegmentType.trailer
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
 
                     End If
                 Case 13
@@ -648,7 +648,7 @@ Partial Public Class FrmVehicles
                         MessageBox.Show(Me, "Missing value for segment #3 Vehicle Width!", "Missing value", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     Else
-                        ReDim veichleCombination(2)
+                        ReDim vehicleCombination(2)
                         ReDim myResHistory(2)
                         ReDim Front(1, 3)
                         ReDim PrevFront(1, 3)
@@ -663,7 +663,7 @@ Partial Public Class FrmVehicles
                         vdata1.MaxTurningAngle = txt_MaxTurning.Text
                         vdata1.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
                         vdata1.ShowHitcPointinGraphic = True
-                        veichleCombination(0) = vdata1
+                        vehicleCombination(0) = vdata1
                         ' Type 13 negates H2 and B2 instead, while F2 and F3 keep their entered
                         ' signs. For example, H2 = 4 is stored as -4.
                         vdata2.Hitch = -1 * txtHitch2.Text
@@ -675,7 +675,7 @@ Partial Public Class FrmVehicles
                         vdata2.VehicleWidth = txt_VeichleWidth_2.Text
                         vdata2.Type = SegmentType.trailer
                         vdata2.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(1) = vdata2
+                        vehicleCombination(1) = vdata2
                         vdata3.Front = txt_Front3.Text
                         vdata3.Back = txt_Back3.Text
                         vdata3.Wheelbase = txt_Wheelbase3.Text
@@ -683,7 +683,7 @@ Partial Public Class FrmVehicles
                         vdata3.VehicleWidth = txt_VeichleWidth_3.Text
                         vdata3.Type = SegmentType.trailer
                         vdata3.MaxSegmentTurningAngle = txt_MaxSegAngle.Text
-                        veichleCombination(2) = vdata3
+                        vehicleCombination(2) = vdata3
                     End If
 
             End Select

@@ -49,11 +49,6 @@ Partial Public Class FrmVehicles
     Dim oVehicleCell As MicroStationDGN.CellElement
     Dim SweepResBlkName As String
     Dim SweepAreaResBlkName As String
-    ''' <summary>
-    ''' This is a separate array from veichleCombination below; the two names differ only in
-    ''' spelling, so check which one a routine reads.
-    ''' </summary>
-    Dim vehicleCombination() As VehicleData
     Dim MaxTurningExceeded As Boolean
     Dim MaxTurningExceededStation As Double
     Dim MaxTurningExceededValue As Double
@@ -65,7 +60,7 @@ Partial Public Class FrmVehicles
     Dim CurrentVeichleType As Integer
     Dim previousSegmentAngle As Double
     Dim fordonslen As Double
-    Dim veichleCombination() As VehicleData
+    Dim vehicleCombination() As VehicleData
 
     Dim Initial_WindowHeight As Integer
 
