@@ -254,8 +254,8 @@ Partial Public Class FrmVehicles
     End Function
 
     Public Function CRads(ByVal dblDegrees As Double) As Double
-        ' Math.Atan(1) * 4 is pi, so for example 90 degrees gives about 1.5708 radians.
-        CRads = dblDegrees / 180 * (Math.Atan(1) * 4)
+        ' For example, 90 degrees gives about 1.5708 radians.
+        CRads = dblDegrees / 180 * Math.PI
     End Function
 
 #End Region

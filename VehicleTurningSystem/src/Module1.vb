@@ -293,7 +293,7 @@ Module Module1
         ATan2 = result
     End Function
     Function Pi() As Double
-        Pi = Math.Atan(1) * 4
+        Pi = Math.PI
     End Function
     ''' <summary>
     ''' Only indices 0 and 1 are read; any extra element is ignored.
@@ -427,9 +427,7 @@ Module Module1
     ''' π/2 gives 90.
     ''' </summary>
     Function CDegrees(ByVal dblRadians As Double) As Double
-        Dim result As Double = 0
-        result = dblRadians / (Math.Atan(1) * 4) * 180
-        Return result
+        Return dblRadians / Math.PI * 180
 
     End Function
 
