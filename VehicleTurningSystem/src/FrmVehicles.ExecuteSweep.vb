@@ -35,7 +35,7 @@ Partial Public Class FrmVehicles
 
         Dim CurrentLengthunitsindex As Double
         Dim Plotfirst As Boolean
-        Dim MaxSweepWidth As Double
+        Dim MaxTruckTurningAngle As Double
         Dim MaxSegmentAngle As Double
         Dim veryLongLength As Double
         Dim numberOfSweeps As Double
@@ -92,7 +92,7 @@ Partial Public Class FrmVehicles
             ' Holds the largest absolute turning angle of the front segment, shown as "Max
             ' Turning Angle" in the final message. It starts negative so the first angle
             ' always replaces it.
-            MaxSweepWidth = -9999
+            MaxTruckTurningAngle = -9999
 
             Dim oldcorners As New SegmentCorners
 
@@ -463,16 +463,16 @@ Partial Public Class FrmVehicles
 
                         ' Calculate the lock to lock speed from the change of turning angle
 
-                        Dim dblOldTurningAngle As Double
+                        Dim dblTurningAngleChange As Double
 
                         Dim dblLocktoLockSpeed As Double
 
                         ' The change in turning angle since the last station. Zero is
                         ' replaced by a tiny value so the speed below does not divide by zero;
                         ' it then comes out huge and is charted as 30.
-                        dblOldTurningAngle = dblTurningAngle - sweepturnresult.TurningAngle
-                        If dblOldTurningAngle = 0 Then
-                            dblOldTurningAngle = 0.00000000000001
+                        dblTurningAngleChange = dblTurningAngle - sweepturnresult.TurningAngle
+                        If dblTurningAngleChange = 0 Then
+                            dblTurningAngleChange = 0.00000000000001
                         End If
 
                         dblTurningAngle = Math.Round(sweepturnresult.TurningAngle, 2)
@@ -481,7 +481,7 @@ Partial Public Class FrmVehicles
                         ' angle change per metre. For example, 40° and 4 give 20 per second. A
                         ' 0.5° change over 0.2 m is 2.5 per metre, which gives 8 m/s before
                         ' conversion to display units.
-                        dblLocktoLockSpeed = MsToMySpeed(Math.Abs((vdata1.MaxTurningAngle * 2) / LockToLock / (dblOldTurningAngle / calcdist / CurrentLengthunitsindex)), lngSpeedUnits)
+                        dblLocktoLockSpeed = MsToMySpeed(Math.Abs((vdata1.MaxTurningAngle * 2) / LockToLock / (dblTurningAngleChange / calcdist / CurrentLengthunitsindex)), lngSpeedUnits)
 
                         If dblLocktoLockSpeed < minVehicleSpeed Then
                             minVehicleSpeed = dblLocktoLockSpeed
@@ -504,7 +504,7 @@ Partial Public Class FrmVehicles
                             ' example, 10 m/s over 0.2 m steps is 50 steps per second, so 20 /
                             ' 50 = 0.4° per step.
                             dblMaxangle = (vdata1.MaxTurningAngle * 2) / LockToLock / (VehicleSpeed / calcdist / CurrentLengthunitsindex)
-                            If Math.Abs(dblOldTurningAngle) > dblMaxangle Then
+                            If Math.Abs(dblTurningAngleChange) > dblMaxangle Then
                                 Me.Focus()
                                 MessageBox.Show(Me, "Lock to Lock exceeded at station: " & Math.Round(ii * calcdist, 1) & vbLf & vbLf & _
                                             "Set speed to Zero to prevent any stop, max speed is displayed after simulation.", "Decrease speed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -531,8 +531,8 @@ Partial Public Class FrmVehicles
                     If MaxTurningExceeded = False Then
                         If jjj = 0 Then
 
-                            If Math.Abs(sweepturnresult.TurningAngle) > MaxSweepWidth Then
-                                MaxSweepWidth = Math.Abs(sweepturnresult.TurningAngle)
+                            If Math.Abs(sweepturnresult.TurningAngle) > MaxTruckTurningAngle Then
+                                MaxTruckTurningAngle = Math.Abs(sweepturnresult.TurningAngle)
                             End If
 
                             If Math.Abs(sweepturnresult.TurningAngle) > vehicleCombination(0).MaxTurningAngle Then
@@ -722,12 +722,12 @@ PlotResults:
 
             Dim myMessage As String
 
-            myMessage = "Truck Max Turning Angle " & Math.Round(MaxSweepWidth, 1) & "  Lowest speed along path: " & mySpeedSort & messSpeedSort
+            myMessage = "Truck Max Turning Angle " & Math.Round(MaxTruckTurningAngle, 1) & "  Lowest speed along path: " & mySpeedSort & messSpeedSort
 
             ' The segment angle is reported only when the combination has more than one
             ' segment.
             If UBound(vehicleCombination) > 0 Then
-                myMessage = "Truck Max Turning Angle: " & Math.Round(MaxSweepWidth, 1) & "  Max Segment Angle: " & Math.Round(MaxSegmentAngle, 1) & "  Lowest speed along path: " & mySpeedSort & messSpeedSort
+                myMessage = "Truck Max Turning Angle: " & Math.Round(MaxTruckTurningAngle, 1) & "  Max Segment Angle: " & Math.Round(MaxSegmentAngle, 1) & "  Lowest speed along path: " & mySpeedSort & messSpeedSort
             End If
 
 

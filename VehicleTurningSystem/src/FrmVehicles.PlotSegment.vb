@@ -51,39 +51,39 @@ Partial Public Class FrmVehicles
             ' afterwards, also after an error.
             ToolStripStatusLabel1.Text = "Plotting Vehicle"
 
-            Dim lavezkolor As Integer
+            Dim bodyColor As Integer
             ' The body colour is shared by the body outline, the body fill and the hitch point
             ' circle.
-            lavezkolor = My.Settings.VehicleBodyOutlineColor
-            Dim lavezkolork As Integer
-            lavezkolork = My.Settings.WheelOutlineColor
+            bodyColor = My.Settings.VehicleBodyOutlineColor
+            Dim wheelColor As Integer
+            wheelColor = My.Settings.WheelOutlineColor
 
-            Dim coldack As Integer
+            Dim treadColor As Integer
             ' The tread colour is used only for the three tread lines of each wheel, never for the
             ' wheel outlines.
-            coldack = My.Settings.TyreTreadColor
+            treadColor = My.Settings.TyreTreadColor
 
             ' Styles and weights are held as Object, so each can be either the text "ByLevel" or a
             ' concrete value. The comparisons and assignments below are resolved at run time.
-            Dim lavezkolorlt As Object
-            lavezkolorlt = My.Settings.VehicleBodyOutlineLineType
+            Dim bodyLineType As Object
+            bodyLineType = My.Settings.VehicleBodyOutlineLineType
 
-            Dim lavezkolorktlw As Object
-            lavezkolorktlw = My.Settings.WheelOutlineLineWeight
+            Dim wheelLineWeight As Object
+            wheelLineWeight = My.Settings.WheelOutlineLineWeight
 
-            Dim lavezkolorktlt As Object
-            lavezkolorktlt = My.Settings.WheelOutlineLineType
+            Dim wheelLineType As Object
+            wheelLineType = My.Settings.WheelOutlineLineType
 
-            Dim lavezkolorlw As Object
+            Dim bodyLineWeight As Object
             ' A weight other than "ByLevel" is assigned to LineWeight as stored. A value that
             ' cannot be converted raises, and the plot ends at the Catch.
-            lavezkolorlw = My.Settings.VehicleBodyOutlineLineWeight
+            bodyLineWeight = My.Settings.VehicleBodyOutlineLineWeight
 
-            Dim coldackkolorktltkkc As Object
-            coldackkolorktltkkc = My.Settings.TyreTreadLineType
+            Dim treadLineType As Object
+            treadLineType = My.Settings.TyreTreadLineType
 
-            Dim coldackkolorktltkk As Object
-            coldackkolorktltkk = My.Settings.TyreTreadLineWeight
+            Dim treadLineWeight As Object
+            treadLineWeight = My.Settings.TyreTreadLineWeight
 
             Dim myLevelVehicleBody As MicroStationDGN.Level
             ' The three levels are resolved once here and reused for every element. So one level
@@ -128,22 +128,22 @@ Partial Public Class FrmVehicles
             ' oEle gets its symbology even when a shape is drawn instead, because the shape copies
             ' LineStyle and LineWeight from it. This setup must therefore come before the shape
             ' branch.
-            oEle.Color = lavezkolor
+            oEle.Color = bodyColor
             oEle.Level = myLevelVehicleBody
             ' The test is an exact match on "ByLevel". Trim is applied only to the name passed to
             ' LineStyles, so a value with spaces round it is treated as a style name.
-            If lavezkolorlt = "ByLevel" Then
+            If bodyLineType = "ByLevel" Then
                 oEle.LineStyle = CADApp.ByLevelLineStyle
             Else
                 ' The style must exist by this name in the active design file. An error from the
                 ' lookup ends the plot through the Catch.
-                oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorlt))
+                oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(bodyLineType))
             End If
-            If lavezkolorlw = "ByLevel" Then
+            If bodyLineWeight = "ByLevel" Then
                 oEle.LineWeight = CADApp.ByLevelLineWeight
             Else
                 ' The stored value is assigned directly and converted at run time.
-                oEle.LineWeight = lavezkolorlw
+                oEle.LineWeight = bodyLineWeight
             End If
 
 
@@ -155,12 +155,12 @@ Partial Public Class FrmVehicles
                 ' Integer divided by 100 with / gives a Double, so a setting of 40 gives 0.4, not
                 ' the 0 that integer division would give.
                 myPolyLine.Transparency = vehicletransparencyPercentage / 100
-                myPolyLine.FillColor = lavezkolor
+                myPolyLine.FillColor = bodyColor
                 ' Every element in this call takes the same myGraphicGroup value. That ties the
                 ' body, hitch circle, wheels and tread lines of the segment into one graphic
                 ' group.
                 myPolyLine.GraphicGroup = myGraphicGroup
-                myPolyLine.Color = lavezkolor
+                myPolyLine.Color = bodyColor
                 myPolyLine.Level = myLevelVehicleBody
                 ' Reuses the style and weight already resolved on oEle, including the ByLevel
                 ' cases, so shape and outline match. oEle itself is never added in this branch.
@@ -196,18 +196,18 @@ Partial Public Class FrmVehicles
                 myAxle = CADApp.CreateEllipseElement2(Nothing, myEllipseCenter, RadAxle, RadAxle, myHitchPointCircleOrientation, -1)
                 ' The circle follows the body colour, level, style and weight, not the wheel
                 ' settings.
-                myAxle.Color = lavezkolor
+                myAxle.Color = bodyColor
                 myAxle.Level = myLevelVehicleBody
-                If lavezkolorlt = "ByLevel" Then
+                If bodyLineType = "ByLevel" Then
                     myAxle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    myAxle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorlt))
+                    myAxle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(bodyLineType))
                 End If
 
-                If lavezkolorlw = "ByLevel" Then
+                If bodyLineWeight = "ByLevel" Then
                     myAxle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    myAxle.LineWeight = lavezkolorlw
+                    myAxle.LineWeight = bodyLineWeight
                 End If
                 'Add element after adding myGraphicGroup value
                 myAxle.GraphicGroup = myGraphicGroup
@@ -274,17 +274,17 @@ Partial Public Class FrmVehicles
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
                 ' Wheel outlines use the wheel colour, level, style and weight. The tread lines
                 ' that follow use the tyre tread settings instead.
-                oEle.Color = lavezkolork
+                oEle.Color = wheelColor
                 oEle.Level = myLevelWheelRib
-                If lavezkolorktlt = "ByLevel" Then
+                If wheelLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                 End If
-                If lavezkolorktlw = "ByLevel" Then
+                If wheelLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = lavezkolorktlw
+                    oEle.LineWeight = wheelLineWeight
                 End If
                 ' The outline joins the segment's graphic group before it is added, as every
                 ' element in this method does.
@@ -306,17 +306,17 @@ Partial Public Class FrmVehicles
                 ' Tread lines follow the same ByLevel rule as the body, but with the tread style
                 ' and weight settings.
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -332,17 +332,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -358,17 +358,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -414,17 +414,17 @@ Partial Public Class FrmVehicles
 
                 ' The right front outline uses the same wheel settings as the left one.
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = lavezkolork
+                oEle.Color = wheelColor
                 oEle.Level = myLevelWheelRib
-                If lavezkolorktlt = "ByLevel" Then
+                If wheelLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                 End If
-                If lavezkolorktlw = "ByLevel" Then
+                If wheelLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = lavezkolorktlw
+                    oEle.LineWeight = wheelLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -442,17 +442,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -468,17 +468,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -494,17 +494,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -553,17 +553,17 @@ Partial Public Class FrmVehicles
 
                 ' Back wheel outlines use the same wheel settings as the front wheels.
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = lavezkolork
+                oEle.Color = wheelColor
                 oEle.Level = myLevelWheelRib
-                If lavezkolorktlt = "ByLevel" Then
+                If wheelLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                 End If
-                If lavezkolorktlw = "ByLevel" Then
+                If wheelLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = lavezkolorktlw
+                    oEle.LineWeight = wheelLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -580,17 +580,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -606,17 +606,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -632,17 +632,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -689,17 +689,17 @@ Partial Public Class FrmVehicles
 
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = lavezkolork
+                oEle.Color = wheelColor
                 oEle.Level = myLevelWheelRib
-                If lavezkolorktlt = "ByLevel" Then
+                If wheelLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                 End If
-                If lavezkolorktlw = "ByLevel" Then
+                If wheelLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = lavezkolorktlw
+                    oEle.LineWeight = wheelLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -715,17 +715,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -741,17 +741,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -767,17 +767,17 @@ Partial Public Class FrmVehicles
                 oPoints(1).Z = 0
 
                 oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                oEle.Color = coldack
+                oEle.Color = treadColor
                 oEle.Level = myLevelTyreTread
-                If coldackkolorktltkkc = "ByLevel" Then
+                If treadLineType = "ByLevel" Then
                     oEle.LineStyle = CADApp.ByLevelLineStyle
                 Else
-                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                    oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                 End If
-                If coldackkolorktltkk = "ByLevel" Then
+                If treadLineWeight = "ByLevel" Then
                     oEle.LineWeight = CADApp.ByLevelLineWeight
                 Else
-                    oEle.LineWeight = coldackkolorktltkk
+                    oEle.LineWeight = treadLineWeight
                 End If
                 oEle.GraphicGroup = myGraphicGroup
                 objDoc.AddElement(oEle)
@@ -832,17 +832,17 @@ Partial Public Class FrmVehicles
                         ' The same wheel colour, level, style and weight settings apply to the
                         ' second axle.
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = lavezkolork
+                        oEle.Color = wheelColor
                         oEle.Level = myLevelWheelRib
-                        If lavezkolorktlt = "ByLevel" Then
+                        If wheelLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                         End If
-                        If lavezkolorktlw = "ByLevel" Then
+                        If wheelLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = lavezkolorktlw
+                            oEle.LineWeight = wheelLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -858,17 +858,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -884,17 +884,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -910,17 +910,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -964,17 +964,17 @@ Partial Public Class FrmVehicles
                         oPoints(8) = CADApp.Point3dFromXYZ(res.R_BackWheel2LeftFront2.x, res.R_BackWheel2LeftFront2.y, 0)
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = lavezkolork
+                        oEle.Color = wheelColor
                         oEle.Level = myLevelWheelRib
-                        If lavezkolorktlt = "ByLevel" Then
+                        If wheelLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(lavezkolorktlt))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(wheelLineType))
                         End If
-                        If lavezkolorktlw = "ByLevel" Then
+                        If wheelLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = lavezkolorktlw
+                            oEle.LineWeight = wheelLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -990,17 +990,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -1016,17 +1016,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
@@ -1042,17 +1042,17 @@ Partial Public Class FrmVehicles
                         oPoints(1).Z = 0
 
                         oEle = CADApp.CreateLineElement1(Nothing, oPoints)
-                        oEle.Color = coldack
+                        oEle.Color = treadColor
                         oEle.Level = myLevelTyreTread
-                        If coldackkolorktltkkc = "ByLevel" Then
+                        If treadLineType = "ByLevel" Then
                             oEle.LineStyle = CADApp.ByLevelLineStyle
                         Else
-                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(coldackkolorktltkkc))
+                            oEle.LineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(treadLineType))
                         End If
-                        If coldackkolorktltkk = "ByLevel" Then
+                        If treadLineWeight = "ByLevel" Then
                             oEle.LineWeight = CADApp.ByLevelLineWeight
                         Else
-                            oEle.LineWeight = coldackkolorktltkk
+                            oEle.LineWeight = treadLineWeight
                         End If
                         oEle.GraphicGroup = myGraphicGroup
                         objDoc.AddElement(oEle)
