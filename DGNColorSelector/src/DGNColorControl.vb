@@ -57,7 +57,6 @@ Public Class DGNColorControl
     Public Function GetLevelColor(ByVal Level As String) As Long
         Dim lvl As MicroStationDGN.Level
         GetLevelColor = 0
-        Dim GetLevelcolorIndex As Long = 0
 
         ' Levels with an empty name are skipped. If no level matches, the result stays 0, which is
         ' colour index 0.
@@ -65,8 +64,7 @@ Public Class DGNColorControl
 
             If (lvl.Name.ToString <> "") Then
                 If (lvl.Name = Level) Then
-                    GetLevelcolorIndex = lvl.ElementColor
-                    GetLevelColor = GetLevelcolorIndex
+                    GetLevelColor = lvl.ElementColor
                     Exit For
                 End If
             End If
@@ -102,24 +100,17 @@ Public Class DGNColorControl
     ''' &amp;H40 (64), green is &amp;H80 (128) and blue is &amp;HFF (255).
     ''' </summary>
     Private Function GetR(ByVal pCol As Long) As Byte
-        Dim a As Byte
-        a = pCol Mod &H100
-
-        GetR = a
+        GetR = pCol Mod &H100
     End Function
 
     Private Function GetG(ByVal pCol As Long) As Byte
-        Dim a As Byte
         pCol = pCol \ &H100
-        a = pCol Mod &H100
-        GetG = a
+        GetG = pCol Mod &H100
     End Function
     Private Function GetB(ByVal pCol As Long) As Byte
-        Dim a As Byte
         pCol = pCol \ &H100
         pCol = pCol \ &H100
-        a = pCol Mod &H100
-        GetB = a
+        GetB = pCol Mod &H100
     End Function
 
     Private Sub ComboBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox1.DrawItem
@@ -260,10 +251,10 @@ Public Class DGNColorControl
             End Set
         End Property
 
-        Public Sub New(ByVal text__1 As String, ByVal color__2 As System.Drawing.Color, ByVal DGNcolor_3 As Integer)
-            Me.Text = text__1
-            Me.Color = color__2
-            Me.DGNColor = DGNcolor_3
+        Public Sub New(ByVal text As String, ByVal color As System.Drawing.Color, ByVal dgnColor As Integer)
+            Me.Text = text
+            Me.Color = color
+            Me.DGNColor = dgnColor
         End Sub
 
     End Class

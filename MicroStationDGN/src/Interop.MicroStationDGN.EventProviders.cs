@@ -18,7 +18,7 @@ namespace MicroStationDGN
             IConnectionPoint tmp = null;
             Guid g_IID = new System.Guid(new byte[] { 46, 17, 131, 215, 243, 241, 212, 17, 168, 234, 0, 80, 139, 77, 143, 237 });
             m_ConnectionPointContainer.FindConnectionPoint(ref g_IID, out tmp);
-            m_ConnectionPoint = (IConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
@@ -210,7 +210,7 @@ namespace MicroStationDGN
             IConnectionPoint tmp = null;
             Guid g_IID = new System.Guid(new byte[] { 140, 94, 174, 168, 108, 62, 213, 17, 169, 53, 0, 80, 139, 77, 143, 237 });
             m_ConnectionPointContainer.FindConnectionPoint(ref g_IID, out tmp);
-            m_ConnectionPoint = (IConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
