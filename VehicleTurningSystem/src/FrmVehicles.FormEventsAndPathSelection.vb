@@ -330,8 +330,7 @@ Partial Public Class FrmVehicles
     Public Sub ProcessSelection(ByRef oElement As MicroStationDGN.Element)
         ' Runs ExaminePath through Me.Invoke on the thread that owns the form, so the controls it
         ' touches are only changed there.
-        Dim test As ILocateAcceptedElementDelegate = New ILocateAcceptedElementDelegate(AddressOf ExaminePath)
-        Me.Invoke(test, New Object() {oElement.ID64, oElement})
+        Me.Invoke(New ILocateAcceptedElementDelegate(AddressOf ExaminePath), New Object() {oElement.ID64, oElement})
     End Sub
 
     Private Sub ExaminePath(ByVal ElementId As Long, ByVal myElement As MicroStationDGN.Element)

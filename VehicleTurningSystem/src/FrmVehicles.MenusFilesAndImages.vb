@@ -407,13 +407,10 @@ Partial Public Class FrmVehicles
                     binReader.Close()
 
                     Dim memStream As New System.IO.MemoryStream(bytes)
-                    Dim byteWritten As String = ""
-
-                    byteWritten = Convert.ToBase64String(memStream.ToArray())
                     ' The picture is kept as Base64 text in RichTextBox1, and its TextChanged
                     ' handler decodes it into pbUserImage. The box never has the focus, so it is not
                     ' validated: the text is written into the vehicle's UserImage column here.
-                    Me.RichTextBox1.Text = byteWritten
+                    Me.RichTextBox1.Text = Convert.ToBase64String(memStream.ToArray())
                     Me.RichTextBox1.DataBindings("Text").WriteValue()
                     memStream.Close()
 
@@ -466,11 +463,9 @@ Partial Public Class FrmVehicles
         If response = Windows.Forms.DialogResult.OK Then
 
             Dim memStream As New System.IO.MemoryStream
-            Dim byteWritten As String = ""
 
             ' Base64 of an empty array is empty text, so TextChanged clears the picture.
-            byteWritten = Convert.ToBase64String(memStream.ToArray())
-            Me.RichTextBox1.Text = byteWritten
+            Me.RichTextBox1.Text = Convert.ToBase64String(memStream.ToArray())
             Me.RichTextBox1.DataBindings("Text").WriteValue()
 
         Else

@@ -20,11 +20,8 @@ Partial Public Class FrmVehicles
 
     Public Function GetNextGraphicGroupName() As Long
 
-        Dim nGrpName As Long
-        nGrpName = 0
         ' Each call moves the counter on, so each caller gets a new number.
-        nGrpName = CADApp.UpdateGraphicGroupNumber()
-        GetNextGraphicGroupName = nGrpName
+        Return CADApp.UpdateGraphicGroupNumber()
 
     End Function
 #End Region
@@ -38,7 +35,6 @@ Partial Public Class FrmVehicles
         'if roundup is false then 8 is 5, and 13 is 10
         Dim lAns As Long
         If Not IsNumeric(nValue) Then Return 0
-        nValue = CDbl(nValue)
         ' True is -1 in VB, so -RoundUp And 1 gives 1 or 0, shifting the quotient by +0.5 or -0.5.
         ' For example, 11 with step 5 gives 2.7, which becomes 3 and then 15.
         Dim Roundup_Test As Object = nValue / nCeiling + (-0.5 + (-RoundUp And 1))

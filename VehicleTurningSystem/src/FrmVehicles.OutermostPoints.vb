@@ -35,15 +35,15 @@ Partial Public Class FrmVehicles
 
         Dim ENVcolor As Integer = My.Settings.VehicleSweptEnvelopeColor
         Dim ENVlevel As Level
-        Dim eNVtYPE As String = My.Settings.EnvelopeLineType
+        Dim ENVlineType As String = My.Settings.EnvelopeLineType
         Dim ENVlineStyle As MicroStationDGN.LineStyle
 
         ' The literal "ByLevel" selects the by-level style. Any other value is trimmed and looked
         ' up by name in the active design file.
-        If eNVtYPE = "ByLevel" Then
+        If ENVlineType = "ByLevel" Then
             ENVlineStyle = CADApp.ByLevelLineStyle
         Else
-            ENVlineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(eNVtYPE))
+            ENVlineStyle = CADApp.ActiveDesignFile.LineStyles(Trim(ENVlineType))
         End If
         ' This is left untyped because it holds either the string "ByLevel" from settings or a
         ' numeric weight.
@@ -73,9 +73,7 @@ Partial Public Class FrmVehicles
         ReDim InterSectArray(0)
         ReDim DragVertex(0)
         myMaxHalfWidth = 0.0
-        Dim datacount As Integer
-        datacount = UBound(vehicleCombination)
-        For i = 0 To datacount
+        For i = 0 To UBound(vehicleCombination)
             If vehicleCombination(i).VehicleWidth > myMaxHalfWidth Then myMaxHalfWidth = vehicleCombination(i).VehicleWidth
             If vehicleCombination(i).Width > tempVal Then tempVal = vehicleCombination(i).Width
         Next

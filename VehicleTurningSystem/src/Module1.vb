@@ -179,17 +179,16 @@ Module Module1
             If ActiveSteeringType = 2 Then
                 If Lastsegment = True Then
                     Dim Anglman As Double = 0
-                    Dim PartAnglee As Double = 0
+                    Dim RearSteerAngle As Double = 0
                     ' Used as radians, because it is subtracted from a radian direction.
-                    PartAnglee = glbTurningAngle
-                    Dim dx, dy, ax As Double
+                    RearSteerAngle = glbTurningAngle
+                    Dim dx, dy As Double
                     dx = CurrentFrontSweepPoint.x - CurrentBackSweepPoint.x
                     dy = CurrentFrontSweepPoint.y - CurrentBackSweepPoint.y
 
-                    ax = dx
                     ' Direction from back to front in the range [0, 2π). Select takes the first
                     ' matching case, so the last case only sees negative dx.
-                    Select Case ax
+                    Select Case dx
                         Case Is > 0
                             If dy >= 0 Then
                                 Anglman = Math.Atan(dy / dx)
@@ -204,14 +203,14 @@ Module Module1
                             Anglman = Math.Atan(dy / dx) + Math.PI
                     End Select
 
-                    CurrentBackSweepPoint.x = PrevBackPoint(0) + CrosslengthHalved * Math.Cos(Anglman - PartAnglee)
-                    CurrentBackSweepPoint.y = PrevBackPoint(1) + CrosslengthHalved * Math.Sin(Anglman - PartAnglee)
+                    CurrentBackSweepPoint.x = PrevBackPoint(0) + CrosslengthHalved * Math.Cos(Anglman - RearSteerAngle)
+                    CurrentBackSweepPoint.y = PrevBackPoint(1) + CrosslengthHalved * Math.Sin(Anglman - RearSteerAngle)
 
 
                     ' These stay in radians, while TurningAngle below is in degrees.
-                    Result.LeftBackwheelAngle = -1 * PartAnglee
-                    Result.RightBackwheelAngle = -1 * PartAnglee
-                    Result.TurningAngle = CDegrees(-1 * PartAnglee)
+                    Result.LeftBackwheelAngle = -1 * RearSteerAngle
+                    Result.RightBackwheelAngle = -1 * RearSteerAngle
+                    Result.TurningAngle = CDegrees(-1 * RearSteerAngle)
 
                 End If
 
@@ -244,9 +243,7 @@ Module Module1
 
         Dim dot_PROD As Double = DotProduct(Ax, Ay, Bx, By, Cx, Cy)
         Dim CrossP As Double = CrossProductLength(Ax, Ay, Bx, By, Cx, Cy)
-        Dim CROSSP_R As Double = CrossP
-        Dim angle2 As Double = ATan2(CROSSP_R, CSng(dot_PROD))
-        GetAnglesweep = angle2
+        GetAnglesweep = ATan2(CrossP, CSng(dot_PROD))
 
     End Function
     Private Function DotProduct(ByVal Ax As Double, ByVal Ay As Double, ByVal Bx As Double, ByVal By As Double, ByVal Cx As Double, ByVal Cy As Double) As Double
