@@ -116,7 +116,7 @@ Public Class DGNColorControl
     Private Sub ComboBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox1.DrawItem
         ' Index is -1 when there is no item to paint.
         If e.Index >= 0 Then
-            Dim ArrColorInfo As ColorInfo = DirectCast(Me.ComboBox1.Items(e.Index), ColorInfo)
+            Dim ItemColorInfo As ColorInfo = DirectCast(Me.ComboBox1.Items(e.Index), ColorInfo)
             Dim DGNColor As Integer = DirectCast(Me.ComboBox1.Items(e.Index), ColorInfo).DGNColor
             e.DrawBackground()
             Dim rect As Rectangle = New Rectangle()
@@ -125,7 +125,7 @@ Public Class DGNColorControl
             rect.Y = e.Bounds.Y + 2
             rect.Width = 18
             rect.Height = (e.Bounds.Height - 5)
-            Using colorBrush As New SolidBrush(ArrColorInfo.Color)
+            Using colorBrush As New SolidBrush(ItemColorInfo.Color)
                 e.Graphics.FillRectangle(colorBrush, rect)
             End Using
             e.Graphics.DrawRectangle(System.Drawing.SystemPens.WindowText, rect)
@@ -136,7 +136,7 @@ Public Class DGNColorControl
                 Linebr = SystemBrushes.WindowText
             End If
 
-            e.Graphics.DrawString(ArrColorInfo.Text, Me.Font, Linebr, e.Bounds.X + rect.X + rect.Width + 2, e.Bounds.Y + (e.Bounds.Height - Me.Font.Height) / 2)
+            e.Graphics.DrawString(ItemColorInfo.Text, Me.Font, Linebr, e.Bounds.X + rect.X + rect.Width + 2, e.Bounds.Y + (e.Bounds.Height - Me.Font.Height) / 2)
             If ((e.State And DrawItemState.NoFocusRect) = 0) Then
                 e.DrawFocusRectangle()
             End If

@@ -9,7 +9,7 @@ Partial Public Class FrmVehicles
     'define an XML File path variable
 #End Region
 
-    Private Delegate Sub ILocateAcceptedElementDelegate(ByVal CellID As Long, ByVal myElement As MicroStationDGN.Element)
+    Private Delegate Sub ILocateAcceptedElementDelegate(ByVal ElementId As Long, ByVal myElement As MicroStationDGN.Element)
     Private Delegate Sub OnDesignFileOpenedDelegate()
 
 #Region "DataSet Manipulation Functions"

@@ -306,36 +306,36 @@ Module Module1
         Dim cross As Boolean
         ' cross variable will give us whether the lines intersect or not
 
-        Dim i2, i3, i5 As New TDPoint
+        Dim startOffset, direction1, direction2 As New TDPoint
         Dim denominator As Double, U1 As Double, U2 As Double
         ' denominator for our calculations.
         ' U1 & U2 are our coefficients of intersection on our lines.
         ' U1 is the intersection point for Line1 with Line2.
         ' U2 is the intersection point for Line2 with Line1.
-        Dim i4 As New TDPoint
+        Dim intersection As New TDPoint
 
-        i2.x = Line1.x - Line2.x
+        startOffset.x = Line1.x - Line2.x
         ' goes into the calculation of U1 and U2, called divisor
-        i2.y = Line1.y - Line2.y
+        startOffset.y = Line1.y - Line2.y
 
-        i3.x = Line1.x2 - Line1.x
+        direction1.x = Line1.x2 - Line1.x
         ' goes into the calculation of U1 only, called dividend
-        i3.y = Line1.y2 - Line1.y
+        direction1.y = Line1.y2 - Line1.y
 
-        i5.x = Line2.x2 - Line2.x
+        direction2.x = Line2.x2 - Line2.x
         ' goes into the calculation of U2 only, also dividend.
-        i5.y = Line2.y2 - Line2.y
+        direction2.y = Line2.y2 - Line2.y
 
         Dim retVal As Integer = 0
-        denominator = i5.y * i3.x - i5.x * i3.y
+        denominator = direction2.y * direction1.x - direction2.x * direction1.y
         cross = Not (denominator = 0.0)
 
         ' A) Check if the lines intersect inside the pixel region -> if(( Ua >= -eps)  &&  ( Ua <= 1.0 + eps)  &&  ( Ub >= -eps)  &&  ( Ub <= 1.0 + eps ))
         If Not cross Then retVal = (-1)
         If (cross) Then
             ' If lines don't intersect, retVal = -1.
-            U1 = (i5.x * i2.y - i5.y * i2.x) / denominator
-            U2 = (i3.x * i2.y - i3.y * i2.x) / denominator
+            U1 = (direction2.x * startOffset.y - direction2.y * startOffset.x) / denominator
+            U2 = (direction1.x * startOffset.y - direction1.y * startOffset.x) / denominator
 
             If (((U1 < 0.0) Or (U2 < 0.0))) Then 'if outside the pixel line (inside the pixel range), retVal -1.
                 retVal = (-1)
@@ -346,21 +346,21 @@ Module Module1
                 retVal = (-1)
 
             End If
-            i4.x = (Line1.x + (U1 * i3.x))
+            intersection.x = (Line1.x + (U1 * direction1.x))
             ' Calculate the coordinates of the intersection of Line1 and Line2.
-            i4.y = (Line1.y + (U1 * i3.y))
+            intersection.y = (Line1.y + (U1 * direction1.y))
         End If
 
         ' End Check
 
         If (retVal = (-1)) Then
-            i4.cross = False
-            Return i4
+            intersection.cross = False
+            Return intersection
             ' If Line1 and Line2 don't cross, exit function and go to the next line in your code.
         Else
             ' else, your algorithm.
-            i4.cross = True
-            Return i4
+            intersection.cross = True
+            Return intersection
         End If
 
     End Function
