@@ -85,7 +85,7 @@ Module Module1
         Dim PrevFrontPoint(1) As Double, PrevBackPoint(1) As Double
         Dim PartAngle As Double
         Dim OC As Double, CL As Double
-        Dim CR_Radius As Double, CrosslengthHalved As Double
+        Dim CR_Radius As Double, Crosslength As Double
 
         Dim CurrentFrontSweepPoint As SWEEPPOINTAPI
         Dim CurrentBackSweepPoint As SWEEPPOINTAPI
@@ -135,11 +135,11 @@ Module Module1
         If Length(PrevBackPoint, i2New) > Length(PrevBackPoint, i1New) Then
             CR(0) = i1New(0)
             CR(1) = i1New(1)
-            CrosslengthHalved = Length(PrevBackPoint, i1New)
+            Crosslength = Length(PrevBackPoint, i1New)
         Else
             CR(0) = i2New(0)
             CR(1) = i2New(1)
-            CrosslengthHalved = Length(PrevBackPoint, i2New)
+            Crosslength = Length(PrevBackPoint, i2New)
         End If
 
         ' A zero sine means straight travel. A very large radius stands in here, so the division
@@ -149,7 +149,7 @@ Module Module1
         Else
             ' Radius from a chord and its angle. A chord of 2 with TurningA 0.0831 gives 1 / 0.083
             ' ≈ 12.05.
-            CR_Radius = ((CrosslengthHalved / 2) / Math.Sin(TurningA))
+            CR_Radius = ((Crosslength / 2) / Math.Sin(TurningA))
         End If
 
 
@@ -173,7 +173,7 @@ Module Module1
 
         ' The rear-steer override runs only when g > 0, the steering type is 2 and this is the
         ' last segment. It rotates the back point about the previous back point, keeping the
-        ' distance CrosslengthHalved.
+        ' distance Crosslength.
         If g > 0 Then
 
             If ActiveSteeringType = 2 Then
@@ -203,8 +203,8 @@ Module Module1
                             Anglman = Math.Atan(dy / dx) + Math.PI
                     End Select
 
-                    CurrentBackSweepPoint.x = PrevBackPoint(0) + CrosslengthHalved * Math.Cos(Anglman - RearSteerAngle)
-                    CurrentBackSweepPoint.y = PrevBackPoint(1) + CrosslengthHalved * Math.Sin(Anglman - RearSteerAngle)
+                    CurrentBackSweepPoint.x = PrevBackPoint(0) + Crosslength * Math.Cos(Anglman - RearSteerAngle)
+                    CurrentBackSweepPoint.y = PrevBackPoint(1) + Crosslength * Math.Sin(Anglman - RearSteerAngle)
 
 
                     ' These stay in radians, while TurningAngle below is in degrees.
